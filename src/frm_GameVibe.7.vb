@@ -142,11 +142,11 @@ Partial Public Class frm_GameVibe
         End If
     End Sub
 #Region "Form Drag Management"
-    Private Sub frm_GameVibe_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub frm_GameVibe_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
         frm_drag = True                                     'Sets drag to true.
         frm_mousey = Windows.Forms.Cursor.Position.Y - Me.Top 'Sets frm_mousey to the mouse Y offset from the form top.
     End Sub
-    Private Sub frm_GameVibe_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub frm_GameVibe_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
         If frm_drag = True Then                             'If the form is in drag mode..
             ' For example, pressing at cursor Y 300 with Top 250 stores 50, and moving the cursor
             ' to 320 sets Top to 270. X uses frm_point, which is refreshed only while not
@@ -158,7 +158,7 @@ Partial Public Class frm_GameVibe
             frm_point = Me.PointToClient(Control.MousePosition) 'This gets the X and Y position of the mouse on the form in client coords.
         End If
     End Sub
-    Private Sub frm_GameVibe_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub frm_GameVibe_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseUp
         frm_drag = False                                   'Takes form out of drag mode.
     End Sub
 #End Region

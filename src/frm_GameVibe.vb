@@ -9,33 +9,33 @@ Partial Public Class frm_GameVibe
     Public GameStarted As Boolean
     Private CombinedCopy As GameVibeData
 
-    Private Tune1_SoundCard1 As cls_ActiveNote
-    Private Tune2_SoundCard1 As cls_ActiveNote
-    Private Tune3_SoundCard1 As cls_ActiveNote
-    Private Tune4_SoundCard1 As cls_ActiveNote
-    Private Tune5_SoundCard1 As cls_ActiveNote
-    Private Tune6_SoundCard1 As cls_ActiveNote
-    Private Tune7_SoundCard1 As cls_ActiveNote
-    Private Tune8_SoundCard1 As cls_ActiveNote
-    Private Tune9_SoundCard1 As cls_ActiveNote
-    Private Tune1_SoundCard2 As cls_ActiveNote
-    Private Tune2_SoundCard2 As cls_ActiveNote
-    Private Tune3_SoundCard2 As cls_ActiveNote
-    Private Tune4_SoundCard2 As cls_ActiveNote
-    Private Tune5_SoundCard2 As cls_ActiveNote
-    Private Tune6_SoundCard2 As cls_ActiveNote
-    Private Tune7_SoundCard2 As cls_ActiveNote
-    Private Tune8_SoundCard2 As cls_ActiveNote
-    Private Tune9_SoundCard2 As cls_ActiveNote
+    Private Tune1_SoundCard1 As New cls_ActiveNote
+    Private Tune2_SoundCard1 As New cls_ActiveNote
+    Private Tune3_SoundCard1 As New cls_ActiveNote
+    Private Tune4_SoundCard1 As New cls_ActiveNote
+    Private Tune5_SoundCard1 As New cls_ActiveNote
+    Private Tune6_SoundCard1 As New cls_ActiveNote
+    Private Tune7_SoundCard1 As New cls_ActiveNote
+    Private Tune8_SoundCard1 As New cls_ActiveNote
+    Private Tune9_SoundCard1 As New cls_ActiveNote
+    Private Tune1_SoundCard2 As New cls_ActiveNote
+    Private Tune2_SoundCard2 As New cls_ActiveNote
+    Private Tune3_SoundCard2 As New cls_ActiveNote
+    Private Tune4_SoundCard2 As New cls_ActiveNote
+    Private Tune5_SoundCard2 As New cls_ActiveNote
+    Private Tune6_SoundCard2 As New cls_ActiveNote
+    Private Tune7_SoundCard2 As New cls_ActiveNote
+    Private Tune8_SoundCard2 As New cls_ActiveNote
+    Private Tune9_SoundCard2 As New cls_ActiveNote
 
-    Private TuneFL_SoundCard1 As cls_ActiveNote
-    Private TuneFL_SoundCard2 As cls_ActiveNote
-    Private TuneFR_SoundCard1 As cls_ActiveNote
-    Private TuneFR_SoundCard2 As cls_ActiveNote
-    Private TuneRL_SoundCard1 As cls_ActiveNote
-    Private TuneRL_SoundCard2 As cls_ActiveNote
-    Private TuneRR_SoundCard1 As cls_ActiveNote
-    Private TuneRR_SoundCard2 As cls_ActiveNote
+    Private TuneFL_SoundCard1 As New cls_ActiveNote
+    Private TuneFL_SoundCard2 As New cls_ActiveNote
+    Private TuneFR_SoundCard1 As New cls_ActiveNote
+    Private TuneFR_SoundCard2 As New cls_ActiveNote
+    Private TuneRL_SoundCard1 As New cls_ActiveNote
+    Private TuneRL_SoundCard2 As New cls_ActiveNote
+    Private TuneRR_SoundCard1 As New cls_ActiveNote
+    Private TuneRR_SoundCard2 As New cls_ActiveNote
     Private GameManagerClient As UdpClient
     Private GameManagerThreadReceive As Thread
 
@@ -46,6 +46,11 @@ Partial Public Class frm_GameVibe
     Private Startup_UsingSC1 As Boolean
     Private Startup_UsingSC2 As Boolean
 
+    Private frm_drag As Boolean
+    Private frm_mousex As Integer
+    Private frm_mousey As Integer
+    Private frm_point As Point
+
     Dim GetDif_Heave As GetDif_25msTimer
     Dim GetDif_Surge As GetDif_SwaySurge
     Dim GetDif_Sway As GetDif_SwaySurge
@@ -54,7 +59,7 @@ Partial Public Class frm_GameVibe
     Dim GetDif_RL As GetDif_25msTimer
     Dim GetDif_RR As GetDif_25msTimer
 
-    Private Sub frm_GameVibe_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frm_GameVibe_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim ShowMsgs As Boolean = True
         For Each arg As String In My.Application.CommandLineArgs
             If arg.ToLower.StartsWith("-") Then
@@ -102,7 +107,7 @@ Partial Public Class frm_GameVibe
             ' Binding 65533 (game manager) and 65534 (game engine) fails if another process
             ' already holds either port. That failure is taken to mean a second copy is running,
             ' so the catch closes this form.
-            GameManagerClient = New UdpClient(65533)
+            GameManagerClient = BindExclusive(65533)
 
             GameManagerThreadReceive = New Thread(AddressOf GameManagerReceiveMessages)
             ' Background threads do not keep the process alive once the form closes, so the
@@ -110,7 +115,7 @@ Partial Public Class frm_GameVibe
             GameManagerThreadReceive.IsBackground = True
             GameManagerThreadReceive.Start()
 
-            GameEngineClient = New UdpClient(65534)
+            GameEngineClient = BindExclusive(65534)
 
             GameEngineThreadReceive = New Thread(AddressOf GameEngineReceiveMessages)
             GameEngineThreadReceive.IsBackground = True
@@ -159,6 +164,16 @@ Partial Public Class frm_GameVibe
 
         End Try
     End Sub
+    ''' <summary>
+    ''' Binds a port that no other socket may share. Mono marks every new socket as reusable, which
+    ''' lets a second copy bind the same UDP port, so that mark is cleared before binding.
+    ''' </summary>
+    Private Function BindExclusive(ByVal Port As Integer) As UdpClient
+        Dim Client As New UdpClient
+        Client.Client.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.ReuseAddress, False)
+        Client.Client.Bind(New Net.IPEndPoint(Net.IPAddress.Any, Port))
+        Return Client
+    End Function
     ''' <summary>
     ''' Load later sends the game list request to whatever address this property last set.
     ''' </summary>

@@ -1,5 +1,5 @@
 Imports GameVibe_PluginAPI
-Imports GameVibe_PluginAPI.IPlugin_GameVibe
+Imports Soundlocation = GameVibe_PluginAPI.IPlugin_GameVibe.Soundlocation
 
 Namespace MyAudio
 ''' <summary>

@@ -1,0 +1,157 @@
+Imports System.Reflection
+Imports System.Text
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs the program's windows on one UI thread with a message loop, as the program does, and
+''' records what the stand-in audio plugin writes and which message boxes appear. Message boxes
+''' are answered with MessageBoxAnswer so that no test waits on a person.
+''' </summary>
+Public Module Program
+
+    Public MessageBoxAnswer As DialogResult = DialogResult.OK
+    Private ReadOnly Messages As New List(Of String)
+    Private ReadOnly Output As New StringBuilder
+    Private Marshal As Control
+
+    ''' <summary>Keeps a copy of everything written to the console.</summary>
+    Private Class Recorder
+        Inherits TextWriter
+        Private ReadOnly Console As TextWriter = System.Console.Out
+        Public Overrides ReadOnly Property Encoding As Encoding = Encoding.UTF8
+        Public Overrides Sub Write(value As Char)
+            SyncLock Output
+                Output.Append(value)
+                Console.Write(value)
+            End SyncLock
+        End Sub
+    End Class
+
+    ''' <summary>
+    ''' The tests' own process is started with an argument to run a part of the program that ends
+    ''' the process: "load-plugin Name" loads one audio plugin, "start args" runs GameVibe.
+    ''' </summary>
+    <STAThread>
+    Sub Main(ByVal args As String())
+        Dim closer As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler closer.Tick, Sub() AnswerMessageBoxes(Sub(text) Console.WriteLine("message: " & text))
+        closer.Start()
+        If args(0) = "load-plugin" Then
+            Dim loader As New GameVibe_Interface.Plugin_GameVibe
+            loader.load_GameDashPlugin(args(1))
+            Console.WriteLine("loaded " & loader.GameVibe_plugin.AudioAPIName_GameVibe)
+        Else
+            GameVibe.My.MyProject.Application.Run(args.Skip(1).ToArray)
+        End If
+    End Sub
+
+    Private Sub Record(ByVal text As String)
+        SyncLock Messages
+            Messages.Add(text)
+        End SyncLock
+    End Sub
+
+    Private Sub AnswerMessageBoxes(ByVal Report As Action(Of String))
+        For Each box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType.Name = "MessageBoxForm").ToList
+            Dim field As FieldInfo = box.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+            Report(box.Text & ": " & If(field Is Nothing, "", field.GetValue(box)))
+            box.DialogResult = MessageBoxAnswer
+        Next
+    End Sub
+
+    ''' <summary>Runs an action of a test on the UI thread and waits for it.</summary>
+    Public Sub OnUi(ByVal action As Action)
+        If Marshal Is Nothing Then
+            Console.SetOut(New Recorder)
+            Dim ready As New ManualResetEvent(False)
+            Dim ui As New Thread(Sub()
+                                     Marshal = New Control
+                                     Marshal.CreateControl()
+                                     Dim closer As New Windows.Forms.Timer With {.Interval = 100}
+                                     AddHandler closer.Tick, Sub() AnswerMessageBoxes(AddressOf Record)
+                                     closer.Start()
+                                     ready.Set()
+                                     Application.Run()
+                                 End Sub)
+            ui.SetApartmentState(ApartmentState.STA)
+            ui.IsBackground = True
+            ui.Start()
+            ready.WaitOne()
+        End If
+        Marshal.Invoke(action)
+    End Sub
+
+    Public Function OnUi(Of T)(ByVal getter As Func(Of T)) As T
+        Dim result As T
+        OnUi(Sub() result = getter())
+        Return result
+    End Function
+
+    ''' <summary>Listens where the saved game-manager address points, as the game manager does.</summary>
+    Public GameManager As Net.Sockets.UdpClient
+
+    ''' <summary>
+    ''' Starts GameVibe's main window once, as the program's start does, with a game list of two
+    ''' games and a saved game-manager address on this machine.
+    ''' </summary>
+    Public Function Main_Window() As frm_GameVibe
+        If GameManager Is Nothing Then
+            File.WriteAllText(SavePath_GameVibe & "/GameList.cfg", "-" & vbCrLf & "Game A" & vbCrLf & "Game B" & vbCrLf)
+            File.WriteAllText(SavePath_GameVibe & "/GameManager_SavedIp.cfg", "127.0.0.2")
+            GameManager = New Net.Sockets.UdpClient(New Net.IPEndPoint(Net.IPAddress.Parse("127.0.0.2"), 65527))
+            GameManager.Client.ReceiveTimeout = 5000
+            OnUi(Sub() GameVibe.My.MyProject.Forms.frm_GameVibe.Show())
+        End If
+        Return OnUi(Function() GameVibe.My.MyProject.Forms.frm_GameVibe)
+    End Function
+
+    ''' <summary>Lines the stand-in plugin and the program wrote since the last call.</summary>
+    Public Function TakeOutput() As String
+        SyncLock Output
+            Dim text As String = Output.ToString
+            Output.Clear()
+            Return text
+        End SyncLock
+    End Function
+
+    Public Function TakeMessages() As List(Of String)
+        SyncLock Messages
+            Dim list As New List(Of String)(Messages)
+            Messages.Clear()
+            Return list
+        End SyncLock
+    End Function
+
+    ''' <summary>Waits up to five seconds for a condition that the program meets on its own threads.</summary>
+    Public Function WaitFor(ByVal condition As Func(Of Boolean)) As Boolean
+        Dim clock As Stopwatch = Stopwatch.StartNew
+        While clock.ElapsedMilliseconds < 5000
+            If condition() Then Return True
+            Thread.Sleep(20)
+        End While
+        Return condition()
+    End Function
+
+    ''' <summary>Sends one datagram on loopback, as the game manager or the game engine does.</summary>
+    Public Sub Send(ByVal Port As Integer, ByVal Text As String)
+        Using client As New Net.Sockets.UdpClient
+            Dim bytes As Byte() = Encoding.ASCII.GetBytes(Text)
+            client.Send(bytes, bytes.Length, "127.0.0.1", Port)
+        End Using
+    End Sub
+
+    ''' <summary>Runs this test program in a process of its own and returns what it wrote.</summary>
+    Public Function RunChild(ByVal DataFolder As String, ByVal ParamArray args As String()) As String
+        Dim info As New ProcessStartInfo("mono", """" & Assembly.GetExecutingAssembly.Location & """ " & String.Join(" ", args)) With {
+            .UseShellExecute = False, .RedirectStandardOutput = True}
+        info.EnvironmentVariables("XDG_DATA_HOME") = DataFolder
+        Using child As Process = Process.Start(info)
+            Dim text As String = child.StandardOutput.ReadToEnd
+            Assert.True(child.WaitForExit(30000))
+            Return text
+        End Using
+    End Function
+
+End Module
