@@ -67,6 +67,9 @@ Public Module Program
             Console.SetOut(New Recorder)
             Dim ready As New ManualResetEvent(False)
             Dim ui As New Thread(Sub()
+                                     ' An exception the program leaves unhandled on this thread is written out
+                                     ' rather than closing every window, as happens when the runner ends.
+                                     AddHandler Application.ThreadException, Sub(sender, e) Console.WriteLine(e.Exception)
                                      Marshal = New Control
                                      Marshal.CreateControl()
                                      Dim closer As New Windows.Forms.Timer With {.Interval = 100}
@@ -103,6 +106,9 @@ Public Module Program
             GameManager = New Net.Sockets.UdpClient(New Net.IPEndPoint(Net.IPAddress.Parse("127.0.0.2"), 65527))
             GameManager.Client.ReceiveTimeout = 5000
             OnUi(Sub() GameVibe.My.MyProject.Forms.frm_GameVibe.Show())
+            ' The tray icon is taken down while the UI thread still runs; left to the finalizer
+            ' at exit, Mono fails on it and the run ends with an error.
+            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() OnUi(Sub() GameVibe.My.MyProject.Forms.frm_GameVibe.NotifyIcon1.Dispose())
         End If
         Return OnUi(Function() GameVibe.My.MyProject.Forms.frm_GameVibe)
     End Function
