@@ -441,6 +441,12 @@ Partial Public Class frm_GameVibe
 
                 Call SetText_txt_GameName(GameName_Data(1))
 
+                ' The GameVibe profile linked to the game manager's profile is selected and loaded.
+                If cbo_GameNameList.Text <> "-" And cbo_GameNameList.Text.Replace(" ", "") = GameName_Data(1) Then
+                    cb_SelectedProfile_ProfileEditor.SelectedItem = GetGM_Link(cbo_GameNameList.Text, GameManger_ProfileName)
+                    GameProfileChanged(cbo_GameNameList.Text)
+                End If
+
             ElseIf InputString.Contains("GameList") = True Then
 
                 Call Set_GameList(InputString)

@@ -91,25 +91,25 @@ Partial Public Class frm_GameVibe
                 ' four-corner path while the other starts a single channel.
                 If CombinedCopy._GameVibeData_01._Lable = "Chassis" And Is_3DSoundCard2 = "3D" Then
 
-                    Tune1_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_1
-                    Tune1_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
-                    Tune1_SoundCard2.Set_VibeID = "Chassis FL"
-                    Tune1_SoundCard2.Start_Tune()
+                    TuneFL_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_1
+                    TuneFL_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
+                    TuneFL_SoundCard2.Set_VibeID = "Chassis FL"
+                    TuneFL_SoundCard2.Start_Tune()
 
-                    Tune1_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_1
-                    Tune1_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
-                    Tune1_SoundCard2.Set_VibeID = "Chassis FR"
-                    Tune1_SoundCard2.Start_Tune()
+                    TuneFR_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_1
+                    TuneFR_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
+                    TuneFR_SoundCard2.Set_VibeID = "Chassis FR"
+                    TuneFR_SoundCard2.Start_Tune()
 
-                    Tune1_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_1
-                    Tune1_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
-                    Tune1_SoundCard2.Set_VibeID = "Chassis RL"
-                    Tune1_SoundCard2.Start_Tune()
+                    TuneRL_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_1
+                    TuneRL_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
+                    TuneRL_SoundCard2.Set_VibeID = "Chassis RL"
+                    TuneRL_SoundCard2.Start_Tune()
 
-                    Tune1_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_1
-                    Tune1_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
-                    Tune1_SoundCard2.Set_VibeID = "Chassis RR"
-                    Tune1_SoundCard2.Start_Tune()
+                    TuneRR_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_1
+                    TuneRR_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
+                    TuneRR_SoundCard2.Set_VibeID = "Chassis RR"
+                    TuneRR_SoundCard2.Start_Tune()
 
                 Else
                     ' Same single-channel start as card 1, using Card_2 and this input's card 2
@@ -212,25 +212,25 @@ Partial Public Class frm_GameVibe
             If Startup_UsingSC2 = True Then
                 If CombinedCopy._GameVibeData_02._Lable = "Chassis" And Is_3DSoundCard2 = "3D" Then
 
-                    Tune2_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_2
-                    Tune2_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
-                    Tune2_SoundCard2.Set_VibeID = "Chassis FL"
-                    Tune2_SoundCard2.Start_Tune()
+                    TuneFL_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_2
+                    TuneFL_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
+                    TuneFL_SoundCard2.Set_VibeID = "Chassis FL"
+                    TuneFL_SoundCard2.Start_Tune()
 
-                    Tune2_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_2
-                    Tune2_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
-                    Tune2_SoundCard2.Set_VibeID = "Chassis FR"
-                    Tune2_SoundCard2.Start_Tune()
+                    TuneFR_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_2
+                    TuneFR_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
+                    TuneFR_SoundCard2.Set_VibeID = "Chassis FR"
+                    TuneFR_SoundCard2.Start_Tune()
 
-                    Tune2_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_2
-                    Tune2_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
-                    Tune2_SoundCard2.Set_VibeID = "Chassis RL"
-                    Tune2_SoundCard2.Start_Tune()
+                    TuneRL_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_2
+                    TuneRL_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
+                    TuneRL_SoundCard2.Set_VibeID = "Chassis RL"
+                    TuneRL_SoundCard2.Start_Tune()
 
-                    Tune2_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_2
-                    Tune2_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
-                    Tune2_SoundCard2.Set_VibeID = "Chassis RR"
-                    Tune2_SoundCard2.Start_Tune()
+                    TuneRR_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_2
+                    TuneRR_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
+                    TuneRR_SoundCard2.Set_VibeID = "Chassis RR"
+                    TuneRR_SoundCard2.Start_Tune()
                 Else
                     Tune2_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_2
                     Tune2_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
@@ -312,25 +312,25 @@ Partial Public Class frm_GameVibe
             If Startup_UsingSC2 = True Then
                 If CombinedCopy._GameVibeData_03._Lable = "Chassis" And Is_3DSoundCard2 = "3D" Then
 
-                    Tune3_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_3
-                    Tune3_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
-                    Tune3_SoundCard2.Set_VibeID = "Chassis FL"
-                    Tune3_SoundCard2.Start_Tune()
+                    TuneFL_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_3
+                    TuneFL_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
+                    TuneFL_SoundCard2.Set_VibeID = "Chassis FL"
+                    TuneFL_SoundCard2.Start_Tune()
 
-                    Tune3_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_3
-                    Tune3_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
-                    Tune3_SoundCard2.Set_VibeID = "Chassis FR"
-                    Tune3_SoundCard2.Start_Tune()
+                    TuneFR_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_3
+                    TuneFR_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
+                    TuneFR_SoundCard2.Set_VibeID = "Chassis FR"
+                    TuneFR_SoundCard2.Start_Tune()
 
-                    Tune3_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_3
-                    Tune3_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
-                    Tune3_SoundCard2.Set_VibeID = "Chassis RL"
-                    Tune3_SoundCard2.Start_Tune()
+                    TuneRL_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_3
+                    TuneRL_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
+                    TuneRL_SoundCard2.Set_VibeID = "Chassis RL"
+                    TuneRL_SoundCard2.Start_Tune()
 
-                    Tune3_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_3
-                    Tune3_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
-                    Tune3_SoundCard2.Set_VibeID = "Chassis RR"
-                    Tune3_SoundCard2.Start_Tune()
+                    TuneRR_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_3
+                    TuneRR_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
+                    TuneRR_SoundCard2.Set_VibeID = "Chassis RR"
+                    TuneRR_SoundCard2.Start_Tune()
                 Else
                     Tune3_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_3
                     Tune3_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
@@ -409,25 +409,25 @@ Partial Public Class frm_GameVibe
             If Startup_UsingSC2 = True Then
                 If CombinedCopy._GameVibeData_04._Lable = "Chassis" And Is_3DSoundCard2 = "3D" Then
 
-                    Tune4_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_4
-                    Tune4_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
-                    Tune4_SoundCard2.Set_VibeID = "Chassis FL"
-                    Tune4_SoundCard2.Start_Tune()
+                    TuneFL_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_4
+                    TuneFL_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
+                    TuneFL_SoundCard2.Set_VibeID = "Chassis FL"
+                    TuneFL_SoundCard2.Start_Tune()
 
-                    Tune4_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_4
-                    Tune4_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
-                    Tune4_SoundCard2.Set_VibeID = "Chassis FR"
-                    Tune4_SoundCard2.Start_Tune()
+                    TuneFR_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_4
+                    TuneFR_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
+                    TuneFR_SoundCard2.Set_VibeID = "Chassis FR"
+                    TuneFR_SoundCard2.Start_Tune()
 
-                    Tune4_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_4
-                    Tune4_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
-                    Tune4_SoundCard2.Set_VibeID = "Chassis RL"
-                    Tune4_SoundCard2.Start_Tune()
+                    TuneRL_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_4
+                    TuneRL_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
+                    TuneRL_SoundCard2.Set_VibeID = "Chassis RL"
+                    TuneRL_SoundCard2.Start_Tune()
 
-                    Tune4_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_4
-                    Tune4_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
-                    Tune4_SoundCard2.Set_VibeID = "Chassis RR"
-                    Tune4_SoundCard2.Start_Tune()
+                    TuneRR_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_4
+                    TuneRR_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
+                    TuneRR_SoundCard2.Set_VibeID = "Chassis RR"
+                    TuneRR_SoundCard2.Start_Tune()
                 Else
                     Tune4_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_4
                     Tune4_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
@@ -506,25 +506,25 @@ Partial Public Class frm_GameVibe
             If Startup_UsingSC2 = True Then
                 If CombinedCopy._GameVibeData_05._Lable = "Chassis" And Is_3DSoundCard2 = "3D" Then
 
-                    Tune5_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_5
-                    Tune5_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
-                    Tune5_SoundCard2.Set_VibeID = "Chassis FL"
-                    Tune5_SoundCard2.Start_Tune()
+                    TuneFL_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_5
+                    TuneFL_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
+                    TuneFL_SoundCard2.Set_VibeID = "Chassis FL"
+                    TuneFL_SoundCard2.Start_Tune()
 
-                    Tune5_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_5
-                    Tune5_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
-                    Tune5_SoundCard2.Set_VibeID = "Chassis FR"
-                    Tune5_SoundCard2.Start_Tune()
+                    TuneFR_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_5
+                    TuneFR_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
+                    TuneFR_SoundCard2.Set_VibeID = "Chassis FR"
+                    TuneFR_SoundCard2.Start_Tune()
 
-                    Tune5_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_5
-                    Tune5_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
-                    Tune5_SoundCard2.Set_VibeID = "Chassis RL"
-                    Tune5_SoundCard2.Start_Tune()
+                    TuneRL_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_5
+                    TuneRL_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
+                    TuneRL_SoundCard2.Set_VibeID = "Chassis RL"
+                    TuneRL_SoundCard2.Start_Tune()
 
-                    Tune5_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_5
-                    Tune5_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
-                    Tune5_SoundCard2.Set_VibeID = "Chassis RR"
-                    Tune5_SoundCard2.Start_Tune()
+                    TuneRR_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_5
+                    TuneRR_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
+                    TuneRR_SoundCard2.Set_VibeID = "Chassis RR"
+                    TuneRR_SoundCard2.Start_Tune()
                 Else
                     Tune5_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_5
                     Tune5_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
@@ -601,25 +601,25 @@ Partial Public Class frm_GameVibe
             If Startup_UsingSC2 = True Then
                 If CombinedCopy._GameVibeData_06._Lable = "Chassis" And Is_3DSoundCard2 = "3D" Then
 
-                    Tune6_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_6
-                    Tune6_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
-                    Tune6_SoundCard2.Set_VibeID = "Chassis FL"
-                    Tune6_SoundCard2.Start_Tune()
+                    TuneFL_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_6
+                    TuneFL_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
+                    TuneFL_SoundCard2.Set_VibeID = "Chassis FL"
+                    TuneFL_SoundCard2.Start_Tune()
 
-                    Tune6_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_6
-                    Tune6_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
-                    Tune6_SoundCard2.Set_VibeID = "Chassis FR"
-                    Tune6_SoundCard2.Start_Tune()
+                    TuneFR_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_6
+                    TuneFR_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
+                    TuneFR_SoundCard2.Set_VibeID = "Chassis FR"
+                    TuneFR_SoundCard2.Start_Tune()
 
-                    Tune6_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_6
-                    Tune6_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
-                    Tune6_SoundCard2.Set_VibeID = "Chassis RL"
-                    Tune6_SoundCard2.Start_Tune()
+                    TuneRL_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_6
+                    TuneRL_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
+                    TuneRL_SoundCard2.Set_VibeID = "Chassis RL"
+                    TuneRL_SoundCard2.Start_Tune()
 
-                    Tune6_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_6
-                    Tune6_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
-                    Tune6_SoundCard2.Set_VibeID = "Chassis RR"
-                    Tune6_SoundCard2.Start_Tune()
+                    TuneRR_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_6
+                    TuneRR_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
+                    TuneRR_SoundCard2.Set_VibeID = "Chassis RR"
+                    TuneRR_SoundCard2.Start_Tune()
                 Else
                     Tune6_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_6
                     Tune6_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
@@ -698,25 +698,25 @@ Partial Public Class frm_GameVibe
             If Startup_UsingSC2 = True Then
                 If CombinedCopy._GameVibeData_07._Lable = "Chassis" And Is_3DSoundCard2 = "3D" Then
 
-                    Tune7_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_7
-                    Tune7_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
-                    Tune7_SoundCard2.Set_VibeID = "Chassis FL"
-                    Tune7_SoundCard2.Start_Tune()
+                    TuneFL_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_7
+                    TuneFL_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
+                    TuneFL_SoundCard2.Set_VibeID = "Chassis FL"
+                    TuneFL_SoundCard2.Start_Tune()
 
-                    Tune7_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_7
-                    Tune7_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
-                    Tune7_SoundCard2.Set_VibeID = "Chassis FR"
-                    Tune7_SoundCard2.Start_Tune()
+                    TuneFR_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_7
+                    TuneFR_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
+                    TuneFR_SoundCard2.Set_VibeID = "Chassis FR"
+                    TuneFR_SoundCard2.Start_Tune()
 
-                    Tune7_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_7
-                    Tune7_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
-                    Tune7_SoundCard2.Set_VibeID = "Chassis RL"
-                    Tune7_SoundCard2.Start_Tune()
+                    TuneRL_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_7
+                    TuneRL_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
+                    TuneRL_SoundCard2.Set_VibeID = "Chassis RL"
+                    TuneRL_SoundCard2.Start_Tune()
 
-                    Tune7_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_7
-                    Tune7_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
-                    Tune7_SoundCard2.Set_VibeID = "Chassis RR"
-                    Tune7_SoundCard2.Start_Tune()
+                    TuneRR_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_7
+                    TuneRR_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
+                    TuneRR_SoundCard2.Set_VibeID = "Chassis RR"
+                    TuneRR_SoundCard2.Start_Tune()
                 Else
                     Tune7_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_7
                     Tune7_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
@@ -798,25 +798,25 @@ Partial Public Class frm_GameVibe
             If Startup_UsingSC2 = True Then
                 If CombinedCopy._GameVibeData_08._Lable = "Chassis" And Is_3DSoundCard2 = "3D" Then
 
-                    Tune8_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_8
-                    Tune8_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
-                    Tune8_SoundCard2.Set_VibeID = "Chassis FL"
-                    Tune8_SoundCard2.Start_Tune()
+                    TuneFL_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_8
+                    TuneFL_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
+                    TuneFL_SoundCard2.Set_VibeID = "Chassis FL"
+                    TuneFL_SoundCard2.Start_Tune()
 
-                    Tune8_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_8
-                    Tune8_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
-                    Tune8_SoundCard2.Set_VibeID = "Chassis FR"
-                    Tune8_SoundCard2.Start_Tune()
+                    TuneFR_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_8
+                    TuneFR_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
+                    TuneFR_SoundCard2.Set_VibeID = "Chassis FR"
+                    TuneFR_SoundCard2.Start_Tune()
 
-                    Tune8_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_8
-                    Tune8_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
-                    Tune8_SoundCard2.Set_VibeID = "Chassis RL"
-                    Tune8_SoundCard2.Start_Tune()
+                    TuneRL_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_8
+                    TuneRL_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
+                    TuneRL_SoundCard2.Set_VibeID = "Chassis RL"
+                    TuneRL_SoundCard2.Start_Tune()
 
-                    Tune8_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_8
-                    Tune8_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
-                    Tune8_SoundCard2.Set_VibeID = "Chassis RR"
-                    Tune8_SoundCard2.Start_Tune()
+                    TuneRR_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_8
+                    TuneRR_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
+                    TuneRR_SoundCard2.Set_VibeID = "Chassis RR"
+                    TuneRR_SoundCard2.Start_Tune()
                 Else
                     Tune8_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_8
                     Tune8_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
@@ -900,25 +900,25 @@ Partial Public Class frm_GameVibe
             If Startup_UsingSC2 = True Then
                 If CombinedCopy._GameVibeData_09._Lable = "Chassis" And Is_3DSoundCard2 = "3D" Then
 
-                    Tune9_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_9
-                    Tune9_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
-                    Tune9_SoundCard2.Set_VibeID = "Chassis FL"
-                    Tune9_SoundCard2.Start_Tune()
+                    TuneFL_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_9
+                    TuneFL_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
+                    TuneFL_SoundCard2.Set_VibeID = "Chassis FL"
+                    TuneFL_SoundCard2.Start_Tune()
 
-                    Tune9_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_9
-                    Tune9_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
-                    Tune9_SoundCard2.Set_VibeID = "Chassis FR"
-                    Tune9_SoundCard2.Start_Tune()
+                    TuneFR_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_9
+                    TuneFR_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
+                    TuneFR_SoundCard2.Set_VibeID = "Chassis FR"
+                    TuneFR_SoundCard2.Start_Tune()
 
-                    Tune9_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_9
-                    Tune9_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
-                    Tune9_SoundCard2.Set_VibeID = "Chassis RL"
-                    Tune9_SoundCard2.Start_Tune()
+                    TuneRL_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_9
+                    TuneRL_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
+                    TuneRL_SoundCard2.Set_VibeID = "Chassis RL"
+                    TuneRL_SoundCard2.Start_Tune()
 
-                    Tune9_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_9
-                    Tune9_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
-                    Tune9_SoundCard2.Set_VibeID = "Chassis RR"
-                    Tune9_SoundCard2.Start_Tune()
+                    TuneRR_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_9
+                    TuneRR_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2
+                    TuneRR_SoundCard2.Set_VibeID = "Chassis RR"
+                    TuneRR_SoundCard2.Start_Tune()
                 Else
                     Tune9_SoundCard2.Set_NoteInputSource = cls_ActiveNote.InputSource.Input_9
                     Tune9_SoundCard2.Set_NoteInputCard = cls_ActiveNote.InputCard.Card_2

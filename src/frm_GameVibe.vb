@@ -130,6 +130,9 @@ Partial Public Class frm_GameVibe
             NotifyIcon1.Dispose()
             Me.Close()
         End Try
+        ' Making the sound card window sets its scroll bars, which write their designer values
+        ' into SoundCard1 and SoundCard2, so it is made before the saved settings are loaded.
+        frm_SoundCardSettings.CreateControl()
         LoadSoundCardSettings()
 
         cbo_GameNameList.SelectedItem = "-"

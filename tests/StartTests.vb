@@ -52,7 +52,7 @@ Public Class StartTests
         note.SetVolume_GameVibe(40)
         note.PlayNote_GameVibe(IntPtr.Zero, Guid.Empty)
         Dim output As String = TakeOutput()
-        Assert.Matches("(XAudio2|DirectSound) 0{8}-.* play .*Sounds\\Sin\.wav location=All frequency=0 volume=40", output)
+        Assert.Matches("(XAudio2|DirectSound) 0{8}-0{4}-0{4}-0{4}-0{12} Sin.wav All: play frequency=0 volume=40", output)
     End Sub
 
     <Fact>

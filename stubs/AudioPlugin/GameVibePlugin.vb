@@ -1,7 +1,8 @@
 ' Stand-in for GameVibe's audio plugins (XAudio2_GameVibePlugin.dll and
 ' DirectSound_GameVibePlugin.dll, built from this one source), which play looping notes on a sound
 ' card. It plays nothing: it keeps the note's state and writes one line to standard output each
-' time a note starts or stops, and each time its sound file, location, frequency or volume changes.
+' time a note starts or stops, and each time its sound file, location, frequency or volume changes,
+' naming the plugin, the card's GUID, and the note's sound file and location.
 Imports GameVibe_PluginAPI
 
 Public Class GameVibePlugin
@@ -27,13 +28,13 @@ Public Class GameVibePlugin
     End Property
 
     Private Sub Report(ByVal Text As String)
-        Console.WriteLine(AudioAPIName_GameVibe & " " & _SoundCard_GUID.ToString & " " & Text)
+        Console.WriteLine(AudioAPIName_GameVibe & " " & _SoundCard_GUID.ToString & " " & If(_FilePath, "").Split("\"c, "/"c).Last & " " & _Location.ToString & ": " & Text)
     End Sub
 
     Public Sub PlayNote_GameVibe(ByVal FormHandle As IntPtr, ByVal SoundCard_GUID As Guid) Implements IPlugin_GameVibe.PlayNote_GameVibe
         _SoundCard_GUID = SoundCard_GUID
         _Playing = True
-        Report("play " & _FilePath & " location=" & _Location.ToString & " frequency=" & _Frequency & " volume=" & _Volume)
+        Report("play frequency=" & _Frequency & " volume=" & _Volume)
     End Sub
 
     Public Sub StopNote_GameVibe() Implements IPlugin_GameVibe.StopNote_GameVibe
