@@ -49,13 +49,15 @@ Public Class GameTests
     Private Shared Sub StartGame(ByVal Game As String, ByVal ManagerProfile As String)
         Dim main As frm_GameVibe = Main_Window()
         Send(65533, "GameName:" & Game & ":x:" & ManagerProfile)
-        Assert.True(WaitFor(Function() main.GameStarted))
+        Assert.True(WaitFor(Function() OnUi(Function() main.GameStarted)))
     End Sub
 
     Private Shared Sub EndGame()
         Dim main As frm_GameVibe = Main_Window()
+        ' As in a real session, the labels are settled (250 ms after the last new label) before the game ends.
+        Assert.True(WaitFor(Function() OnUi(Function() Not main.tmr_LookForStartup_Off.Enabled)))
         Send(65534, "GameName:-")
-        Assert.True(WaitFor(Function() Not main.GameStarted))
+        Assert.True(WaitFor(Function() OnUi(Function() Not main.GameStarted)))
     End Sub
 
     <Fact>
@@ -157,7 +159,7 @@ Public Class GameTests
         ' Without sound card settings no note starts, so labels need no vibration ID.
         File.Delete(SavePath_GameVibe & "/SoundCardSettings1.cfg")
         File.Delete(SavePath_GameVibe & "/SoundCardSettings2.cfg")
-        StartGame("GameA", "Default")
+        StartGame("GameB", "Default")
         Try
             ' A label's own processing starts with its second message.
             For i As Integer = 1 To 2

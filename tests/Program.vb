@@ -61,28 +61,32 @@ Public Module Program
         Next
     End Sub
 
+    ''' <summary>Starts the UI thread and the recording of the console, once.</summary>
+    Private Sub StartUi()
+        If Marshal IsNot Nothing Then Return
+        Console.SetOut(New Recorder)
+        Dim ready As New ManualResetEvent(False)
+        Dim ui As New Thread(Sub()
+                                 ' An exception the program leaves unhandled on this thread is written out
+                                 ' rather than closing every window, as happens when the runner ends.
+                                 AddHandler Application.ThreadException, Sub(sender, e) Console.WriteLine(e.Exception)
+                                 Marshal = New Control
+                                 Marshal.CreateControl()
+                                 Dim closer As New Windows.Forms.Timer With {.Interval = 100}
+                                 AddHandler closer.Tick, Sub() AnswerMessageBoxes(AddressOf Record)
+                                 closer.Start()
+                                 ready.Set()
+                                 Application.Run()
+                             End Sub)
+        ui.SetApartmentState(ApartmentState.STA)
+        ui.IsBackground = True
+        ui.Start()
+        ready.WaitOne()
+    End Sub
+
     ''' <summary>Runs an action of a test on the UI thread and waits for it.</summary>
     Public Sub OnUi(ByVal action As Action)
-        If Marshal Is Nothing Then
-            Console.SetOut(New Recorder)
-            Dim ready As New ManualResetEvent(False)
-            Dim ui As New Thread(Sub()
-                                     ' An exception the program leaves unhandled on this thread is written out
-                                     ' rather than closing every window, as happens when the runner ends.
-                                     AddHandler Application.ThreadException, Sub(sender, e) Console.WriteLine(e.Exception)
-                                     Marshal = New Control
-                                     Marshal.CreateControl()
-                                     Dim closer As New Windows.Forms.Timer With {.Interval = 100}
-                                     AddHandler closer.Tick, Sub() AnswerMessageBoxes(AddressOf Record)
-                                     closer.Start()
-                                     ready.Set()
-                                     Application.Run()
-                                 End Sub)
-            ui.SetApartmentState(ApartmentState.STA)
-            ui.IsBackground = True
-            ui.Start()
-            ready.WaitOne()
-        End If
+        StartUi()
         Marshal.Invoke(action)
     End Sub
 
@@ -115,6 +119,7 @@ Public Module Program
 
     ''' <summary>Lines the stand-in plugin and the program wrote since the last call.</summary>
     Public Function TakeOutput() As String
+        StartUi()
         SyncLock Output
             Dim text As String = Output.ToString
             Output.Clear()
