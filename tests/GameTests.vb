@@ -30,7 +30,7 @@ Public Class GameTests
              ._Location2 = Location2, ._SoundFileName2 = "Sqr", ._Start_Vol2 = 0, ._End_Vol2 = 100, ._Start_Freq2 = 30, ._End_Freq2 = 50})
     End Sub
 
-    Private Shared Function Telemetry(ByVal Active As String, ByVal ParamArray Outputs As String()) As String
+    Public Shared Function Telemetry(ByVal Active As String, ByVal ParamArray Outputs As String()) As String
         Dim Xml As String = "<ButtKickerOutputs><_ButtKicker_GameActive>" & Active & "</_ButtKicker_GameActive>"
         For i As Integer = 0 To Outputs.Length - 1
             Xml &= "<_ButtKicker_" & (i + 1) & "_Output>" & Outputs(i) & "</_ButtKicker_" & (i + 1) & "_Output>"
@@ -46,13 +46,13 @@ Public Class GameTests
                        End Function)
     End Function
 
-    Private Shared Sub StartGame(ByVal Game As String, ByVal ManagerProfile As String)
+    Public Shared Sub StartGame(ByVal Game As String, ByVal ManagerProfile As String)
         Dim main As frm_GameVibe = Main_Window()
         Send(65533, "GameName:" & Game & ":x:" & ManagerProfile)
         Assert.True(WaitFor(Function() OnUi(Function() main.GameStarted)))
     End Sub
 
-    Private Shared Sub EndGame()
+    Public Shared Sub EndGame()
         Dim main As frm_GameVibe = Main_Window()
         ' As in a real session, the labels are settled (250 ms after the last new label) before the game ends.
         Assert.True(WaitFor(Function() OnUi(Function() Not main.tmr_LookForStartup_Off.Enabled)))
@@ -63,12 +63,12 @@ Public Class GameTests
     <Fact>
     Public Sub A_new_game_list_is_saved_and_fills_both_game_lists()
         Dim main As frm_GameVibe = Main_Window()
-        Send(65533, "GameList,Game A,Game B,Game C")
-        Assert.True(WaitFor(Function() OnUi(Function() main.cbo_GameNameList.Items.Count = 4)))
-        Assert.Equal({"-", "Game A", "Game B", "Game C"}, File.ReadAllLines(SavePath_GameVibe & "/GameList.cfg"))
-        OnUi(Sub() Assert.Equal({"-", "Game A", "Game B", "Game C"}, GameVibe.My.MyProject.Forms.frm_HiLow.cbo_GameSelected.Items.Cast(Of String)))
-        Send(65533, "GameList,Game A,Game B")
+        Send(65533, "GameList,Game A,Game Z")
         Assert.True(WaitFor(Function() OnUi(Function() main.cbo_GameNameList.Items.Count = 3)))
+        Assert.Equal({"-", "Game A", "Game Z"}, File.ReadAllLines(SavePath_GameVibe & "/GameList.cfg"))
+        OnUi(Sub() Assert.Equal({"-", "Game A", "Game Z"}, GameVibe.My.MyProject.Forms.frm_HiLow.cbo_GameSelected.Items.Cast(Of String)))
+        Send(65533, "GameList," & String.Join(",", Games.Skip(1)))
+        Assert.True(WaitFor(Function() OnUi(Function() main.cbo_GameNameList.Items.Count = Games.Length)))
     End Sub
 
     <Fact>

@@ -31,7 +31,8 @@ Public Module Program
 
     ''' <summary>
     ''' The tests' own process is started with an argument to run a part of the program that ends
-    ''' the process: "load-plugin Name" loads one audio plugin, "start args" runs GameVibe.
+    ''' the process: "load-plugin Name" loads one audio plugin, "start args" runs GameVibe, and
+    ''' "exit args" runs it and chooses Exit from the tray menu after three seconds.
     ''' </summary>
     <STAThread>
     Sub Main(ByVal args As String())
@@ -43,7 +44,13 @@ Public Module Program
             loader.load_GameDashPlugin(args(1))
             Console.WriteLine("loaded " & loader.GameVibe_plugin.AudioAPIName_GameVibe)
         Else
+            If args(0) = "exit" Then
+                Dim clicker As New Windows.Forms.Timer With {.Interval = 3000}
+                AddHandler clicker.Tick, Sub() GameVibe.My.MyProject.Forms.frm_GameVibe.ExitToolStripMenuItem.PerformClick()
+                clicker.Start()
+            End If
             GameVibe.My.MyProject.Application.Run(args.Skip(1).ToArray)
+            Console.WriteLine("closed")
         End If
     End Sub
 
@@ -96,16 +103,18 @@ Public Module Program
         Return result
     End Function
 
+    Public ReadOnly Games As String() = {"-", "Game A", "Game B", "Game C", "Game D"}
+
     ''' <summary>Listens where the saved game-manager address points, as the game manager does.</summary>
     Public GameManager As Net.Sockets.UdpClient
 
     ''' <summary>
-    ''' Starts GameVibe's main window once, as the program's start does, with a game list of two
+    ''' Starts GameVibe's main window once, as the program's start does, with a game list of four
     ''' games and a saved game-manager address on this machine.
     ''' </summary>
     Public Function Main_Window() As frm_GameVibe
         If GameManager Is Nothing Then
-            File.WriteAllText(SavePath_GameVibe & "/GameList.cfg", "-" & vbCrLf & "Game A" & vbCrLf & "Game B" & vbCrLf)
+            File.WriteAllLines(SavePath_GameVibe & "/GameList.cfg", Games)
             File.WriteAllText(SavePath_GameVibe & "/GameManager_SavedIp.cfg", "127.0.0.2")
             GameManager = New Net.Sockets.UdpClient(New Net.IPEndPoint(Net.IPAddress.Parse("127.0.0.2"), 65527))
             GameManager.Client.ReceiveTimeout = 5000
@@ -145,6 +154,15 @@ Public Module Program
         Return condition()
     End Function
 
+    ''' <summary>Raises an event of a control or component as a person's click or key would, through its OnX method.</summary>
+    Public Sub Raise(ByVal Target As Object, ByVal OnEvent As String, Optional ByVal Args As EventArgs = Nothing)
+        Dim Type As Type = Target.GetType
+        While Type.GetMethod(OnEvent, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.DeclaredOnly) Is Nothing
+            Type = Type.BaseType
+        End While
+        Type.GetMethod(OnEvent, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.DeclaredOnly).Invoke(Target, {If(Args, EventArgs.Empty)})
+    End Sub
+
     ''' <summary>Sends one datagram on loopback, as the game manager or the game engine does.</summary>
     Public Sub Send(ByVal Port As Integer, ByVal Text As String)
         Using client As New Net.Sockets.UdpClient
@@ -155,7 +173,14 @@ Public Module Program
 
     ''' <summary>Runs this test program in a process of its own and returns what it wrote.</summary>
     Public Function RunChild(ByVal DataFolder As String, ByVal ParamArray args As String()) As String
-        Dim info As New ProcessStartInfo("mono", """" & Assembly.GetExecutingAssembly.Location & """ " & String.Join(" ", args)) With {
+        Return RunChild(DataFolder, False, args)
+    End Function
+
+    ''' <summary>With OwnNetwork, the process has a network of its own, where GameVibe's ports are free.</summary>
+    Public Function RunChild(ByVal DataFolder As String, ByVal OwnNetwork As Boolean, ByVal ParamArray args As String()) As String
+        Dim command As String = """" & Assembly.GetExecutingAssembly.Location & """ " & String.Join(" ", args)
+        ' Mono's windows need the loopback interface, which a new network starts without.
+        Dim info As New ProcessStartInfo(If(OwnNetwork, "unshare", "mono"), If(OwnNetwork, "-n sh -c 'ip link set lo up && exec mono " & command.Replace("'", "") & "'", command)) With {
             .UseShellExecute = False, .RedirectStandardOutput = True}
         info.EnvironmentVariables("XDG_DATA_HOME") = DataFolder
         Using child As Process = Process.Start(info)

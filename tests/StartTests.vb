@@ -14,8 +14,8 @@ Public Class StartTests
             Assert.True(Directory.Exists(SavePath_GameVibe & "/" & folder), folder)
         Next
         OnUi(Sub()
-                 Assert.Equal({"-", "Game A", "Game B"}, main.cbo_GameNameList.Items.Cast(Of String))
-                 Assert.Equal({"-", "Game A", "Game B"}, GameVibe.My.MyProject.Forms.frm_HiLow.cbo_GameSelected.Items.Cast(Of String))
+                 Assert.Equal(Games, main.cbo_GameNameList.Items.Cast(Of String))
+                 Assert.Equal(Games, GameVibe.My.MyProject.Forms.frm_HiLow.cbo_GameSelected.Items.Cast(Of String))
                  Assert.Equal({"-", "Saw", "Sin", "Sqr", "Tri"}, GameVibe.My.MyProject.Forms.frm_VibeSettings.cbo_Sound_Main.Items.Cast(Of String).OrderBy(Function(s) s))
                  Assert.True(main.NotifyIcon1.Visible)
                  For Each settings As Form In {GameVibe.My.MyProject.Forms.frm_HiLow, GameVibe.My.MyProject.Forms.frm_SoundCardSettings, GameVibe.My.MyProject.Forms.frm_VibeSettings}
