@@ -90,6 +90,7 @@ Partial Class frm_VibeSettings
         'Label1
         '
         Me.Label1.AutoSize = True
+        Me.Label1.BackColor = System.Drawing.Color.Transparent
         Me.Label1.ForeColor = System.Drawing.SystemColors.Control
         Me.Label1.Location = New System.Drawing.Point(21, 12)
         Me.Label1.Name = "Label1"
@@ -325,6 +326,7 @@ Partial Class frm_VibeSettings
         '
         Me.rad_SoundCard1.AutoSize = True
         Me.rad_SoundCard1.Checked = True
+        Me.rad_SoundCard1.BackColor = System.Drawing.Color.Transparent
         Me.rad_SoundCard1.ForeColor = System.Drawing.SystemColors.Control
         Me.rad_SoundCard1.Location = New System.Drawing.Point(21, 240)
         Me.rad_SoundCard1.Name = "rad_SoundCard1"
@@ -333,6 +335,7 @@ Partial Class frm_VibeSettings
         'rad_SoundCard2
         '
         Me.rad_SoundCard2.AutoSize = True
+        Me.rad_SoundCard2.BackColor = System.Drawing.Color.Transparent
         Me.rad_SoundCard2.ForeColor = System.Drawing.SystemColors.Control
         Me.rad_SoundCard2.Location = New System.Drawing.Point(160, 240)
         Me.rad_SoundCard2.Name = "rad_SoundCard2"
