@@ -21,6 +21,7 @@ case "${1:-test}" in
     install_data
     runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
     status=0
+    rm -f out/results.xml
     xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" out/GameVibe.Tests.exe -noappdomain -parallel none -xml out/results.xml || status=$?
     sed -n 's/.*<assembly .* passed="\([0-9]*\)" failed="\([0-9]*\)".*/\1 passed, \2 failed/p' out/results.xml
     exit $status ;;

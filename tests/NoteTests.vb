@@ -73,7 +73,15 @@ Public Class NoteTests
              End Sub)
         Heard.Clear()
         Assert.Equal({50.0, 60.0}, Settled("11111111-1111-1111-1111-111111111111 Saw.wav FR"))
-        OnUi(Sub() Settings.StopTesting())
+        OnUi(Sub()
+                 Settings.StopTesting()
+                 ' The window made at the next start lists the saved IDs.
+                 Using Restarted As New frm_VibeSettings
+                     Restarted.Show()
+                     Assert.Equal("-", Restarted.cbo_VibrationID.Items(0))
+                     Assert.Contains("Kerb Strike", Restarted.cbo_VibrationID.Items.Cast(Of String))
+                 End Using
+             End Sub)
         Assert.True(WaitFor(Function() TakeOutput.Contains("Saw.wav FR: stop")))
     End Sub
 
