@@ -34,8 +34,16 @@ Public Class frm_VibeSettings
         cbo_VibrationID.SelectedItem = "-"
     End Sub
 
+    Private Function IDChosen() As Boolean
+        Return cbo_VibrationID.Text <> "-" And cbo_VibrationID.Text <> ""
+    End Function
+
     Private Function VibeIDFile() As String
         Return SavePath_GameVibe & "\VibeIDs\" & cbo_VibrationID.Text & "_VibrationID.cfg"
+    End Function
+
+    Private Function MaxVolFile() As String
+        Return SavePath_GameVibe & "\SoundsMaxVol\" & cbo_Sound_Main.Text & "_MaxVol.cfg"
     End Function
 
     ''' <summary>
@@ -44,7 +52,7 @@ Public Class frm_VibeSettings
     Private Sub cbo_VibrationID_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbo_VibrationID.TextChanged
         StopTesting()
         Dim VibeIDs As New VibIDSettings With {._Location1 = "None", ._Location2 = "None", ._SoundFileName1 = cbo_Sound1.Text, ._SoundFileName2 = cbo_Sound2.Text}
-        If cbo_VibrationID.Text <> "-" And cbo_VibrationID.Text <> "" And File.Exists(VibeIDFile()) Then
+        If IDChosen() And File.Exists(VibeIDFile()) Then
             Dim reader As New StreamReader(VibeIDFile())
             VibeIDs = DeSerializeString(reader.ReadToEnd, "VibeIDs_Settings")
             reader.Close()
@@ -66,7 +74,7 @@ Public Class frm_VibeSettings
 
     Private Sub btn_SaveVibeID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_SaveVibeID.Click
         btn_Focus.Focus()
-        If cbo_VibrationID.Text = "-" Or cbo_VibrationID.Text = "" Then Exit Sub
+        If Not IDChosen() Then Exit Sub
         Dim VibeIDs As New VibIDSettings With {
             ._Location1 = cbo_Location1.Text, ._SoundFileName1 = cbo_Sound1.Text,
             ._Start_Vol1 = nud_StartVol1.Value, ._End_Vol1 = nud_EndVol1.Value,
@@ -86,17 +94,16 @@ Public Class frm_VibeSettings
     Private Sub cbo_Sound_Main_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbo_Sound_Main.SelectedIndexChanged
         StopTesting()
         IsSoundLeveling = (cbo_Sound_Main.Text <> "-")
-        Dim MaxVolFile As String = SavePath_GameVibe & "\SoundsMaxVol\" & cbo_Sound_Main.Text & "_MaxVol.cfg"
         nud_MaxVol.Value = 100
-        If IsSoundLeveling And File.Exists(MaxVolFile) Then
-            nud_MaxVol.Value = CDbl(File.ReadAllText(MaxVolFile)) * 100
+        If IsSoundLeveling And File.Exists(MaxVolFile()) Then
+            nud_MaxVol.Value = CDbl(File.ReadAllText(MaxVolFile())) * 100
         End If
     End Sub
 
     Private Sub btn_SaveMaxVol_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_SaveMaxVol.Click
         btn_Focus.Focus()
         If IsSoundLeveling Then
-            File.WriteAllText(SavePath_GameVibe & "\SoundsMaxVol\" & cbo_Sound_Main.Text & "_MaxVol.cfg", (nud_MaxVol.Value / 100).ToString)
+            File.WriteAllText(MaxVolFile(), (nud_MaxVol.Value / 100).ToString)
         End If
     End Sub
 
@@ -110,7 +117,7 @@ Public Class frm_VibeSettings
     ''' </summary>
     Sub CanUseTestTone()
         Dim Card As String = If(rad_SoundCard1.Checked, "1", "2")
-        btn_TestTone.Enabled = cbo_VibrationID.Text <> "-" And cbo_VibrationID.Text <> "" And File.Exists(SavePath_GameVibe & "\SoundCardSettings" & Card & ".cfg")
+        btn_TestTone.Enabled = IDChosen() And File.Exists(SavePath_GameVibe & "\SoundCardSettings" & Card & ".cfg")
     End Sub
 
     Private Sub rad_SoundCard_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rad_SoundCard1.CheckedChanged, rad_SoundCard2.CheckedChanged
