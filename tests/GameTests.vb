@@ -38,12 +38,8 @@ Public Class GameTests
         Return Xml & "</ButtKickerOutputs>"
     End Function
 
-    ''' <summary>Waits until the stand-in plugin has written a line that matches the pattern.</summary>
     Private Function Hears(ByVal Pattern As String) As Boolean
-        Return WaitFor(Function()
-                           Heard.Append(TakeOutput)
-                           Return RegularExpressions.Regex.IsMatch(Heard.ToString, Pattern)
-                       End Function)
+        Return Program.Hears(Heard, Pattern)
     End Function
 
     Public Shared Sub StartGame(ByVal Game As String, ByVal ManagerProfile As String)

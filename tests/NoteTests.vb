@@ -10,10 +10,7 @@ Public Class NoteTests
 
     ''' <summary>Waits for the note's lines, then gives the last volume and frequency it was sent.</summary>
     Private Function Settled(ByVal Note As String) As Double()
-        Assert.True(WaitFor(Function()
-                                Heard.Append(TakeOutput)
-                                Return Heard.ToString.Contains(Note & ": play")
-                            End Function), Heard.ToString)
+        Assert.True(Hears(Heard, Regex.Escape(Note & ": play")), Heard.ToString)
         Threading.Thread.Sleep(300)
         Heard.Append(TakeOutput)
         Dim Lines As String() = Heard.ToString.Split(ChrW(10)).Where(Function(l) l.Contains(Note & ":")).ToArray
@@ -119,10 +116,7 @@ Public Class NoteTests
         Dim Note As cls_ActiveNote = StartNote("Gear Shift", 3)
         Try
             ' Gear 3 of 6, unaffected by sensitivity: 60, capped to 48, at profile volume 50; then silence.
-            Assert.True(WaitFor(Function()
-                                    Heard.Append(TakeOutput)
-                                    Return Regex.IsMatch(Heard.ToString, "Sin.wav All: volume=24\n(.*\n)*.*Sin.wav All: volume=0\n")
-                                End Function), Heard.ToString)
+            Assert.True(Hears(Heard, "Sin.wav All: volume=24\n(.*\n)*.*Sin.wav All: volume=0\n"), Heard.ToString)
         Finally
             Note.Stop_Tune()
         End Try

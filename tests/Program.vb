@@ -144,6 +144,14 @@ Public Module Program
         End SyncLock
     End Function
 
+    ''' <summary>Waits until the stand-in plugin has written a line that matches the pattern, keeping what it wrote in Heard.</summary>
+    Public Function Hears(ByVal Heard As StringBuilder, ByVal Pattern As String) As Boolean
+        Return WaitFor(Function()
+                           Heard.Append(TakeOutput)
+                           Return RegularExpressions.Regex.IsMatch(Heard.ToString, Pattern)
+                       End Function)
+    End Function
+
     ''' <summary>Waits up to five seconds for a condition that the program meets on its own threads.</summary>
     Public Function WaitFor(ByVal condition As Func(Of Boolean)) As Boolean
         Dim clock As Stopwatch = Stopwatch.StartNew

@@ -6,10 +6,7 @@ Public Class SettingsTests
     Private ReadOnly Heard As New Text.StringBuilder
 
     Private Function Hears(ByVal Pattern As String) As Boolean
-        Return WaitFor(Function()
-                           Heard.Append(TakeOutput)
-                           Return Regex.IsMatch(Heard.ToString, Pattern)
-                       End Function)
+        Return Program.Hears(Heard, Pattern)
     End Function
 
     Private Function HearsNew(ByVal Pattern As String) As Boolean
