@@ -38,8 +38,18 @@ Public Class frm_VibeSettings
         Return cbo_VibrationID.Text <> "-" And cbo_VibrationID.Text <> ""
     End Function
 
+    ''' <summary>
+    ''' The file cls_ActiveNote.Start_Tune reads for the ID: ids containing "Chassis" share one file
+    ''' and ids containing "Collision" another.
+    ''' </summary>
     Private Function VibeIDFile() As String
-        Return SavePath_GameVibe & "\VibeIDs\" & cbo_VibrationID.Text & "_VibrationID.cfg"
+        Dim ID As String = cbo_VibrationID.Text
+        If ID.Contains("Chassis") Then
+            ID = "Chassis"
+        ElseIf ID.Contains("Collision") Then
+            ID = "Collisions"
+        End If
+        Return SavePath_GameVibe & "\VibeIDs\" & ID & "_VibrationID.cfg"
     End Function
 
     Private Function MaxVolFile() As String
@@ -169,6 +179,8 @@ Public Class frm_VibeSettings
         btn_Focus.Focus()
         frm_GameVibe.Enabled = True
         StopTesting()
+        ' Ends sound levelling, so game notes read their sounds' levelling files again.
+        cbo_Sound_Main.SelectedItem = "-"
     End Sub
     'MOVING THE FORM================================
     Private Sub frm_VibeSettings_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown

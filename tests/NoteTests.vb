@@ -36,8 +36,8 @@ Public Class NoteTests
         MyProfileSettings = New ProfileSettings With {._VolumeVibe_01 = 100}
         Dim Settings As frm_VibeSettings = OnUi(Function() GameVibe.My.MyProject.Forms.frm_VibeSettings)
         OnUi(Sub()
-                 Settings.cbo_VibrationID.Text = "Kerb Strike"
-                 Assert.Equal("None", Settings.cbo_Location1.Text)
+                 ' Typed as the windows show the label; saved to the file its notes read.
+                 Settings.cbo_VibrationID.Text = "Collision F/B"
                  Settings.cbo_Location1.SelectedItem = "FR"
                  Settings.cbo_Sound1.SelectedItem = "Saw"
                  Settings.nud_EndVol1.Value = 100
@@ -48,12 +48,12 @@ Public Class NoteTests
                  Settings.cbo_Sound_Main.SelectedItem = "Saw"
                  Settings.nud_MaxVol.Value = 50
                  Settings.btn_SaveMaxVol.PerformClick()
-                 Settings.cbo_Sound_Main.SelectedItem = "-"
+                 Settings.HideForm()
              End Sub)
         Assert.Equal((0.5).ToString, File.ReadAllText(SavePath_GameVibe & "/SoundsMaxVol/Saw_MaxVol.cfg"))
 
         ' Full scale: 20 + 80 = 100, front cap 50 %, levelled by half; frequency 30, sent doubled.
-        Dim Note As cls_ActiveNote = StartNote("Kerb Strike", 1)
+        Dim Note As cls_ActiveNote = StartNote("Collision F/B", 1)
         Try
             Assert.Equal({25.0, 60.0}, Settled("11111111-1111-1111-1111-111111111111 Saw.wav FR"))
         Finally
@@ -63,7 +63,7 @@ Public Class NoteTests
         ' The test tone plays card 1's sound at its location, end volume and end frequency.
         OnUi(Sub()
                  Settings.cbo_VibrationID.Text = "-"
-                 Settings.cbo_VibrationID.Text = "Kerb Strike"
+                 Settings.cbo_VibrationID.Text = "Collision F/B"
                  Assert.Equal("Saw", Settings.cbo_Sound1.Text)
                  Assert.True(Settings.btn_TestTone.Enabled)
                  Settings.btn_TestTone.PerformClick()
@@ -76,7 +76,7 @@ Public Class NoteTests
                  Using Restarted As New frm_VibeSettings
                      Restarted.Show()
                      Assert.Equal("-", Restarted.cbo_VibrationID.Items(0))
-                     Assert.Contains("Kerb Strike", Restarted.cbo_VibrationID.Items.Cast(Of String))
+                     Assert.Contains("Collisions", Restarted.cbo_VibrationID.Items.Cast(Of String))
                  End Using
              End Sub)
         Assert.True(WaitFor(Function() TakeOutput.Contains("Saw.wav FR: stop")))
