@@ -211,6 +211,7 @@ Partial Public Class frm_GameVibe
         End If
     End Sub
     Private Sub ExitToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ExitToolStripMenuItem.Click
+        NotifyIcon1.Dispose()
         Me.Close()
     End Sub
     Private Sub HiLowToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles HiLowToolStripMenuItem.Click

@@ -192,9 +192,10 @@ Public Module Program
             .UseShellExecute = False, .RedirectStandardOutput = True}
         info.EnvironmentVariables("XDG_DATA_HOME") = DataFolder
         Using child As Process = Process.Start(info)
-            Dim text As String = child.StandardOutput.ReadToEnd
+            Dim text As Tasks.Task(Of String) = child.StandardOutput.ReadToEndAsync
             Assert.True(child.WaitForExit(30000))
-            Return text
+            Assert.Equal(0, child.ExitCode)
+            Return text.Result
         End Using
     End Function
 

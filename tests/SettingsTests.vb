@@ -292,10 +292,18 @@ Public Class SettingsTests
                  Raise(main, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
                  Assert.Equal(Top + 40, main.Top)
              End Sub)
-        ' Exit closes the program.
-        Dim Output As String = RunChild(Environment.GetEnvironmentVariable("XDG_DATA_HOME"), True, "exit")
-        Assert.Contains("closed", Output)
-        Assert.DoesNotContain("Already Running", Output)
+        ' Exit closes the program. With a tray that shows the icon, as on a desktop, the process
+        ' still ends at once and cleanly.
+        Using Tray As Diagnostics.Process = Diagnostics.Process.Start("trayer")
+            Threading.Thread.Sleep(1000)
+            Try
+                Dim Output As String = RunChild(Environment.GetEnvironmentVariable("XDG_DATA_HOME"), True, "exit")
+                Assert.Contains("closed", Output)
+                Assert.DoesNotContain("Already Running", Output)
+            Finally
+                Tray.Kill()
+            End Try
+        End Using
     End Sub
 
 End Class
