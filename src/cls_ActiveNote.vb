@@ -89,22 +89,27 @@ Public Class cls_ActiveNote
     End Property
 
     ''' <summary>
-    ''' Reads the channel settings and starts the worker once; calls while running do nothing. All
-    ''' ids containing "Chassis" share one file and all ids containing "Collision" share another,
+    ''' The settings file of an id, read here and written by the vibe settings window. All ids
+    ''' containing "Chassis" share one file and all ids containing "Collision" share another,
     ''' while any other id uses a file named after itself.
+    ''' </summary>
+    Shared Function VibeIDFile(ByVal ID As String) As String
+        If ID.Contains("Chassis") = True Then
+            Return (SavePath_GameVibe & "\VibeIDs\Chassis_VibrationID.cfg")
+        ElseIf ID.Contains("Collision") = True Then
+            Return (SavePath_GameVibe & "\VibeIDs\Collisions_VibrationID.cfg")
+        Else
+            Return SavePath_GameVibe & "\VibeIDs\" & ID & "_VibrationID.cfg"
+        End If
+    End Function
+
+    ''' <summary>
+    ''' Reads the channel settings and starts the worker once; calls while running do nothing.
     ''' </summary>
     Sub Start_Tune()
         If IsStarted = False Then
 
-            Dim FilePath As String = ""
-
-            If VibeID.Contains("Chassis") = True Then
-                FilePath = (SavePath_GameVibe & "\VibeIDs\Chassis_VibrationID.cfg")
-            ElseIf VibeID.Contains("Collision") = True Then
-                FilePath = (SavePath_GameVibe & "\VibeIDs\Collisions_VibrationID.cfg")
-            Else
-                FilePath = SavePath_GameVibe & "\VibeIDs\" & VibeID & "_VibrationID.cfg"
-            End If
+            Dim FilePath As String = VibeIDFile(VibeID)
 
             If IO.File.Exists(FilePath) = True Then
                 'Create VibID settings from the VibrationID.cfg file

@@ -38,18 +38,9 @@ Public Class frm_VibeSettings
         Return cbo_VibrationID.Text <> "-" And cbo_VibrationID.Text <> ""
     End Function
 
-    ''' <summary>
-    ''' The file cls_ActiveNote.Start_Tune reads for the ID: ids containing "Chassis" share one file
-    ''' and ids containing "Collision" another.
-    ''' </summary>
+    ''' <summary>The file cls_ActiveNote.Start_Tune reads for the chosen ID.</summary>
     Private Function VibeIDFile() As String
-        Dim ID As String = cbo_VibrationID.Text
-        If ID.Contains("Chassis") Then
-            ID = "Chassis"
-        ElseIf ID.Contains("Collision") Then
-            ID = "Collisions"
-        End If
-        Return SavePath_GameVibe & "\VibeIDs\" & ID & "_VibrationID.cfg"
+        Return cls_ActiveNote.VibeIDFile(cbo_VibrationID.Text)
     End Function
 
     Private Function MaxVolFile() As String
