@@ -309,11 +309,14 @@ Module Mod_ProfileManagement
         LoadProfileNames(frm_GameVibe.cbo_GameNameList.Text.ToString())
 
         ProfileFile = F_Path_LastPro & GameName & "_LastUsedPro.cfg" 'SET PATH TO LAST PRO FILE
-        ' The last-used file is written only together with the Default profile above. For a given
-        ' game it is expected to exist by this point.
-        Dim ReadLastPro As StreamReader = New StreamReader(ProfileFile)
-        Dim ProName As String = ReadLastPro.ReadLine()
-        ReadLastPro.Close()
+        ' The last-used file is written only together with the Default profile above, so it can be
+        ' missing for a game whose Default already existed.
+        Dim ProName As String = ""
+        If File.Exists(ProfileFile) Then
+            Dim ReadLastPro As StreamReader = New StreamReader(ProfileFile)
+            ProName = ReadLastPro.ReadLine()
+            ReadLastPro.Close()
+        End If
 
         Dim HasPro As Boolean = False
         For I = 0 To frm_GameVibe.cb_SelectedProfile_ProfileEditor.Items.Count - 1
@@ -324,7 +327,7 @@ Module Mod_ProfileManagement
         Next
 
         ' ReadLine gives Nothing for an empty file, and VB treats Nothing as equal to "". So an
-        ' empty file, a blank line, or a profile no longer on disk all fall back to Default.
+        ' empty or missing file, a blank line, or a profile no longer on disk all fall back to Default.
         If HasPro = True And ProName <> "" Then
             frm_GameVibe.cb_SelectedProfile_ProfileEditor.SelectedItem = ProName
         Else

@@ -373,16 +373,20 @@ Partial Public Class frm_GameVibe
 
         'Incoming data from GameManager
 
-        Dim bytesIN As Byte() = GameManagerClient.Receive(GameManagerRemoteIpEndPoint)
-        Dim GameManagerReceiveBitArray As New BitArray(bytesIN)
-        ' ASCII decoding turns every byte above 127 into "?".
-        Dim GameManagerReceiveString As String = Encoding.ASCII.GetString(bytesIN)
+        Try
+            Dim bytesIN As Byte() = GameManagerClient.Receive(GameManagerRemoteIpEndPoint)
+            Dim GameManagerReceiveBitArray As New BitArray(bytesIN)
+            ' ASCII decoding turns every byte above 127 into "?".
+            Dim GameManagerReceiveString As String = Encoding.ASCII.GetString(bytesIN)
 
-        Dim d As New SetTextCallback(AddressOf GameManagerDeSerializeInput)
-        ' Invoke runs the handler on the UI thread and waits for it to return, so the next Receive
-        ' only starts after this message has been fully processed. If Receive or Invoke throws, no
-        ' new thread is started and reception ends.
-        Me.Invoke(d, New Object() {GameManagerReceiveString})
+            Dim d As New SetTextCallback(AddressOf GameManagerDeSerializeInput)
+            ' Invoke runs the handler on the UI thread and waits for it to return, so the next
+            ' Receive only starts after this message has been fully processed.
+            Me.Invoke(d, New Object() {GameManagerReceiveString})
+        Catch ex As Exception
+            ' The socket is closed or the form is gone: no new thread is started and reception ends.
+            Exit Sub
+        End Try
 
         GameManagerThreadReceive = New Thread(AddressOf GameManagerReceiveMessages)
 
@@ -400,12 +404,16 @@ Partial Public Class frm_GameVibe
 
         'Incoming data from Game Specific Engine
 
-        Dim bytesIN As Byte() = GameEngineClient.Receive(GameManagerRemoteIpEndPoint)
-        Dim GameEngineReceiveBitArray As New BitArray(bytesIN)
-        Dim GameEngineReceiveString As String = Encoding.ASCII.GetString(bytesIN)
+        Try
+            Dim bytesIN As Byte() = GameEngineClient.Receive(GameManagerRemoteIpEndPoint)
+            Dim GameEngineReceiveBitArray As New BitArray(bytesIN)
+            Dim GameEngineReceiveString As String = Encoding.ASCII.GetString(bytesIN)
 
-        Dim d As New SetTextCallback(AddressOf GameEngineDeSerializeInput)
-        Me.Invoke(d, New Object() {GameEngineReceiveString})
+            Dim d As New SetTextCallback(AddressOf GameEngineDeSerializeInput)
+            Me.Invoke(d, New Object() {GameEngineReceiveString})
+        Catch ex As Exception
+            Exit Sub
+        End Try
 
         GameEngineThreadReceive = New Thread(AddressOf GameEngineReceiveMessages)
 

@@ -129,6 +129,7 @@ Partial Public Class frm_GameVibe
 
             NotifyIcon1.Dispose()
             Me.Close()
+            Exit Sub
         End Try
         ' Making the sound card window sets its scroll bars, which write their designer values
         ' into SoundCard1 and SoundCard2, so it is made before the saved settings are loaded.
@@ -275,7 +276,7 @@ Partial Public Class frm_GameVibe
         MyGameVibeData_Combined._FL_Value = 0
         MyGameVibeData_Combined._FR_Value = 0
         MyGameVibeData_Combined._RL_Value = 0
-        MyGameVibeData_Combined._RL_Value = 0
+        MyGameVibeData_Combined._RR_Value = 0
         MyGameVibeData_Combined.Surge_Dir = False
         MyGameVibeData_Combined.Sway_Dir = False
 
@@ -302,7 +303,7 @@ Partial Public Class frm_GameVibe
         CombinedCopy._FL_Value = 0
         CombinedCopy._FR_Value = 0
         CombinedCopy._RL_Value = 0
-        CombinedCopy._RL_Value = 0
+        CombinedCopy._RR_Value = 0
         CombinedCopy.Surge_Dir = False
         CombinedCopy.Sway_Dir = False
 

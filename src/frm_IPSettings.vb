@@ -100,7 +100,7 @@ Public Class frm_IPSettings
             Case Else
                 ' Codes from 0 to 32 pass through, so Backspace and control keys such as Ctrl+V
                 ' still work; pasted non-digits are cleared later by TextChanged.
-                If Convert.ToByte(e.KeyChar) > Asc(Chr(Keys.Space)) Then
+                If AscW(e.KeyChar) > Asc(Chr(Keys.Space)) Then
                     e.Handled = True
                 End If
 
@@ -118,7 +118,7 @@ Public Class frm_IPSettings
 
 
             Case Else
-                If Convert.ToByte(e.KeyChar) > Asc(Chr(Keys.Space)) Then
+                If AscW(e.KeyChar) > Asc(Chr(Keys.Space)) Then
                     e.Handled = True
                 End If
 
@@ -136,7 +136,7 @@ Public Class frm_IPSettings
 
 
             Case Else
-                If Convert.ToByte(e.KeyChar) > Asc(Chr(Keys.Space)) Then
+                If AscW(e.KeyChar) > Asc(Chr(Keys.Space)) Then
                     e.Handled = True
                 End If
 
@@ -154,7 +154,7 @@ Public Class frm_IPSettings
 
 
             Case Else
-                If Convert.ToByte(e.KeyChar) > Asc(Chr(Keys.Space)) Then
+                If AscW(e.KeyChar) > Asc(Chr(Keys.Space)) Then
                     e.Handled = True
                 End If
 

@@ -193,10 +193,7 @@ Public Class frm_SoundCardSettings
             sw.WriteLine(SerializeString("SoundCard_Settings", SoundCard1))
             sw.Close()
             'If we have preferences from other forms selected, ensure they can see the test tone button
-            If Not (frm_VibeSettings.cbo_VibrationID.Text = "-") Then
-                frm_VibeSettings.btn_TestTone.Enabled = True
-            End If
-            If (frm_VibeSettings.rad_SoundCard1.Checked) Then
+            If Not (frm_VibeSettings.cbo_VibrationID.Text = "-") And frm_VibeSettings.rad_SoundCard1.Checked Then
                 frm_VibeSettings.btn_TestTone.Enabled = True
             End If
         End If
@@ -211,10 +208,7 @@ Public Class frm_SoundCardSettings
             sw.WriteLine(SerializeString("SoundCard_Settings", SoundCard2))
             sw.Close()
             'If we have preferences from other forms selected, ensure they can see the test tone button
-            If Not (frm_VibeSettings.cbo_VibrationID.Text = "-") Then
-                frm_VibeSettings.btn_TestTone.Enabled = True
-            End If
-            If (frm_VibeSettings.rad_SoundCard2.Checked) Then
+            If Not (frm_VibeSettings.cbo_VibrationID.Text = "-") And frm_VibeSettings.rad_SoundCard2.Checked Then
                 frm_VibeSettings.btn_TestTone.Enabled = True
             End If
 

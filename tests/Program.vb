@@ -32,7 +32,8 @@ Public Module Program
     ''' <summary>
     ''' The tests' own process is started with an argument to run a part of the program that ends
     ''' the process: "load-plugin Name" loads one audio plugin, "start args" runs GameVibe, and
-    ''' "exit args" runs it and chooses Exit from the tray menu after three seconds.
+    ''' "exit args" runs it, chooses Exit from the tray menu after three seconds and then sends
+    ''' it a datagram.
     ''' </summary>
     <STAThread>
     Sub Main(ByVal args As String())
@@ -50,6 +51,11 @@ Public Module Program
                 clicker.Start()
             End If
             GameVibe.My.MyProject.Application.Run(args.Skip(1).ToArray)
+            If args(0) = "exit" Then
+                ' The game engine may still send while the program closes.
+                Send(65534, "GameName:-")
+                Thread.Sleep(1000)
+            End If
             Console.WriteLine("closed")
         End If
     End Sub

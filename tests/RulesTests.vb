@@ -27,6 +27,11 @@ Public Class RulesTests
                  GameProfileChanged("Game A")
                  Assert.Equal("Default", main.cb_SelectedProfile_ProfileEditor.Text)
                  main.cbo_GameNameList.SelectedItem = "-"
+                 ' So does a last-used file that is missing while the Default profile exists.
+                 File.Delete(LastUsed)
+                 main.cbo_GameNameList.SelectedItem = "Game A"
+                 Assert.Equal("Default", main.cb_SelectedProfile_ProfileEditor.Text)
+                 main.cbo_GameNameList.SelectedItem = "-"
              End Sub)
         ' Only gear shift, flaps and landing gear take no sensitivity.
         Assert.Equal({False, False, True}, {Uses_Profiling("GEAR SHIFT"), Uses_Profiling("Landing Gear"), Uses_Profiling("Flaps Extra")})

@@ -199,6 +199,10 @@ Public Class SettingsTests
                  Dim Key As New KeyPressEventArgs("x"c)
                  Raise(IP.txt_IP_4, "OnKeyPress", Key)
                  Assert.True(Key.Handled)
+                 ' So is a letter of a non-Latin keyboard layout.
+                 Key = New KeyPressEventArgs(ChrW(&H416))
+                 Raise(IP.txt_IP_1, "OnKeyPress", Key)
+                 Assert.True(Key.Handled)
                  IP.txt_IP_3.Text = "x"
                  Assert.False(IP.btn_SaveIP.Enabled)
                  IP.txt_IP_3.Text = "1"
