@@ -401,6 +401,12 @@ Partial Public Class frm_HiLow
             End Try
         End If
 
+        For Each Limit As TextBox In {txt_Hi_Vibe7_GameLimits, txt_Low_Vibe7_GameLimits, txt_Hi_Vibe8_GameLimits, txt_Low_Vibe8_GameLimits, txt_Hi_Vibe9_GameLimits, txt_Low_Vibe9_GameLimits}
+            If IsNumeric(Limit.Text) = False OrElse Limit.Text.EndsWith(".") Then
+                Can_Activate = False
+            End If
+        Next
+
         ' Save follows the combined result. One failing field is enough to keep it disabled.
         If Can_Activate = True Then
             btn_SaveNewLimits.Enabled = True
@@ -459,9 +465,8 @@ Partial Public Class frm_HiLow
         End If
 
         If txt_Hi_Vibe1_GameLimits.Text <> "" And IsNumeric(txt_Hi_Vibe1_GameLimits.Text) Then
-            ' CInt rounds only for this sign test and the text itself is kept, so "2.7" stays as
-            ' typed.
-            If CInt(txt_Hi_Vibe1_GameLimits.Text) < 0 Then
+            ' The text itself is kept, so "2.7" stays as typed.
+            If CDbl(txt_Hi_Vibe1_GameLimits.Text) < 0 Then
                 txt_Hi_Vibe1_GameLimits.Text = "0"
                 txt_Hi_Vibe1_GameLimits.Select(txt_Hi_Vibe1_GameLimits.Text.Length, 0)
             End If
@@ -491,7 +496,7 @@ Partial Public Class frm_HiLow
         End If
 
         If txt_Hi_Vibe2_GameLimits.Text <> "" And IsNumeric(txt_Hi_Vibe2_GameLimits.Text) Then
-            If txt_Hi_Vibe2_GameLimits.Text < "0" Then
+            If CDbl(txt_Hi_Vibe2_GameLimits.Text) < 0 Then
                 txt_Hi_Vibe2_GameLimits.Text = "0"
                 txt_Hi_Vibe2_GameLimits.Select(txt_Hi_Vibe2_GameLimits.Text.Length, 0)
             End If
@@ -518,7 +523,7 @@ Partial Public Class frm_HiLow
         End If
 
         If txt_Hi_Vibe3_GameLimits.Text <> "" And IsNumeric(txt_Hi_Vibe3_GameLimits.Text) Then
-            If txt_Hi_Vibe3_GameLimits.Text < "0" Then
+            If CDbl(txt_Hi_Vibe3_GameLimits.Text) < 0 Then
                 txt_Hi_Vibe3_GameLimits.Text = "0"
                 txt_Hi_Vibe3_GameLimits.Select(txt_Hi_Vibe3_GameLimits.Text.Length, 0)
             End If
@@ -545,7 +550,7 @@ Partial Public Class frm_HiLow
         End If
 
         If txt_Hi_Vibe4_GameLimits.Text <> "" And IsNumeric(txt_Hi_Vibe4_GameLimits.Text) Then
-            If txt_Hi_Vibe4_GameLimits.Text < "0" Then
+            If CDbl(txt_Hi_Vibe4_GameLimits.Text) < 0 Then
                 txt_Hi_Vibe4_GameLimits.Text = "0"
                 txt_Hi_Vibe4_GameLimits.Select(txt_Hi_Vibe4_GameLimits.Text.Length, 0)
             End If
@@ -572,7 +577,7 @@ Partial Public Class frm_HiLow
         End If
 
         If txt_Hi_Vibe5_GameLimits.Text <> "" And IsNumeric(txt_Hi_Vibe5_GameLimits.Text) Then
-            If txt_Hi_Vibe5_GameLimits.Text < "0" Then
+            If CDbl(txt_Hi_Vibe5_GameLimits.Text) < 0 Then
                 txt_Hi_Vibe5_GameLimits.Text = "0"
                 txt_Hi_Vibe5_GameLimits.Select(txt_Hi_Vibe5_GameLimits.Text.Length, 0)
             End If

@@ -47,9 +47,8 @@ Partial Public Class frm_HiLow
         End If
         ' This check runs after the reset above, so it only sees numeric text.
         If txt_Hi_Vibe6_GameLimits.Text <> "" And IsNumeric(txt_Hi_Vibe6_GameLimits.Text) = True Then
-            ' Both sides are strings, so this is a text comparison against "0", not a numeric one.
-            ' Text ordered before "0" is replaced by "0".
-            If txt_Hi_Vibe6_GameLimits.Text < "0" Then
+            ' A number below zero is replaced by "0".
+            If CDbl(txt_Hi_Vibe6_GameLimits.Text) < 0 Then
                 txt_Hi_Vibe6_GameLimits.Text = "0"
                 txt_Hi_Vibe6_GameLimits.Select(txt_Hi_Vibe6_GameLimits.Text.Length, 0)
             End If
@@ -66,7 +65,7 @@ Partial Public Class frm_HiLow
     End Sub
     ''' <summary>
     ''' Same sequence as the Vibe6 upper limit: "." becomes "0.", non-numeric text becomes "0", and
-    ''' text ordered before "0" becomes "0".
+    ''' a number below zero becomes "0".
     ''' </summary>
     Private Sub txt_Hi_Vibe7_GameLimits_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Hi_Vibe7_GameLimits.TextChanged
 
@@ -80,7 +79,7 @@ Partial Public Class frm_HiLow
             txt_Hi_Vibe7_GameLimits.Select(txt_Hi_Vibe7_GameLimits.Text.Length, 0)
         End If
         If txt_Hi_Vibe7_GameLimits.Text <> "" And IsNumeric(txt_Hi_Vibe7_GameLimits.Text) = True Then
-            If txt_Hi_Vibe7_GameLimits.Text < "0" Then
+            If CDbl(txt_Hi_Vibe7_GameLimits.Text) < 0 Then
                 txt_Hi_Vibe7_GameLimits.Text = "0"
                 txt_Hi_Vibe7_GameLimits.Select(txt_Hi_Vibe7_GameLimits.Text.Length, 0)
             End If
@@ -110,7 +109,7 @@ Partial Public Class frm_HiLow
             txt_Hi_Vibe8_GameLimits.Select(txt_Hi_Vibe8_GameLimits.Text.Length, 0)
         End If
         If txt_Hi_Vibe8_GameLimits.Text <> "" And IsNumeric(txt_Hi_Vibe8_GameLimits.Text) = True Then
-            If txt_Hi_Vibe8_GameLimits.Text < "0" Then
+            If CDbl(txt_Hi_Vibe8_GameLimits.Text) < 0 Then
                 txt_Hi_Vibe8_GameLimits.Text = "0"
                 txt_Hi_Vibe8_GameLimits.Select(txt_Hi_Vibe8_GameLimits.Text.Length, 0)
             End If
@@ -140,7 +139,7 @@ Partial Public Class frm_HiLow
             txt_Hi_Vibe9_GameLimits.Select(txt_Hi_Vibe9_GameLimits.Text.Length, 0)
         End If
         If txt_Hi_Vibe9_GameLimits.Text <> "" And IsNumeric(txt_Hi_Vibe9_GameLimits.Text) = True Then
-            If txt_Hi_Vibe9_GameLimits.Text < "0" Then
+            If CDbl(txt_Hi_Vibe9_GameLimits.Text) < 0 Then
                 txt_Hi_Vibe9_GameLimits.Text = "0"
                 txt_Hi_Vibe9_GameLimits.Select(txt_Hi_Vibe9_GameLimits.Text.Length, 0)
             End If
@@ -203,7 +202,7 @@ Partial Public Class frm_HiLow
         e.Handled = AdminValid_Low(e.KeyChar)
     End Sub
     ''' <summary>
-    ''' Same sequence as the Vibe1 lower limit, except for the floor check below.
+    ''' Same sequence as the Vibe1 lower limit.
     ''' </summary>
     Private Sub txt_Low_Vibe2_GameLimits_NEW_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Low_Vibe2_GameLimits.TextChanged
 
@@ -224,10 +223,8 @@ Partial Public Class frm_HiLow
         End If
 
         If txt_Low_Vibe2_GameLimits.Text <> "" And IsNumeric(txt_Low_Vibe2_GameLimits.Text) = True Then
-            ' CInt rounds to the nearest integer, with halves going to the even one, before the
-            ' comparison. So "-1.4" becomes -1 and is kept, while "-1.5" and "-1.6" both become -2
-            ' and are reset to "-1".
-            If CInt(txt_Low_Vibe2_GameLimits.Text) < -1 Then
+            ' Fractions count as they are: "-1.4" is below -1 and is reset to "-1".
+            If CDbl(txt_Low_Vibe2_GameLimits.Text) < -1 Then
                 txt_Low_Vibe2_GameLimits.Text = "-1"
                 txt_Low_Vibe2_GameLimits.Select(txt_Low_Vibe2_GameLimits.Text.Length, 0)
             End If
@@ -243,7 +240,7 @@ Partial Public Class frm_HiLow
         e.Handled = AdminValid_Low(e.KeyChar)
     End Sub
     ''' <summary>
-    ''' Same sequence as the Vibe2 lower limit, including the CInt rounding in the floor check.
+    ''' Same sequence as the Vibe2 lower limit.
     ''' </summary>
     Private Sub txt_Low_Vibe3_GameLimits_NEW_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Low_Vibe3_GameLimits.TextChanged
 
@@ -264,7 +261,7 @@ Partial Public Class frm_HiLow
         End If
 
         If txt_Low_Vibe3_GameLimits.Text <> "" And IsNumeric(txt_Low_Vibe3_GameLimits.Text) = True Then
-            If CInt(txt_Low_Vibe3_GameLimits.Text) < -1 Then
+            If CDbl(txt_Low_Vibe3_GameLimits.Text) < -1 Then
                 txt_Low_Vibe3_GameLimits.Text = "-1"
                 txt_Low_Vibe3_GameLimits.Select(txt_Low_Vibe3_GameLimits.Text.Length, 0)
             End If
@@ -280,7 +277,7 @@ Partial Public Class frm_HiLow
         e.Handled = AdminValid_Low(e.KeyChar)
     End Sub
     ''' <summary>
-    ''' Same sequence as the Vibe2 lower limit, including the CInt rounding in the floor check.
+    ''' Same sequence as the Vibe2 lower limit.
     ''' </summary>
     Private Sub txt_Low_Vibe4_GameLimits_NEW_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Low_Vibe4_GameLimits.TextChanged
 
@@ -301,7 +298,7 @@ Partial Public Class frm_HiLow
         End If
 
         If txt_Low_Vibe4_GameLimits.Text <> "" And IsNumeric(txt_Low_Vibe4_GameLimits.Text) = True Then
-            If CInt(txt_Low_Vibe4_GameLimits.Text) < -1 Then
+            If CDbl(txt_Low_Vibe4_GameLimits.Text) < -1 Then
                 txt_Low_Vibe4_GameLimits.Text = "-1"
                 txt_Low_Vibe4_GameLimits.Select(txt_Low_Vibe4_GameLimits.Text.Length, 0)
             End If
@@ -317,7 +314,7 @@ Partial Public Class frm_HiLow
         e.Handled = AdminValid_Low(e.KeyChar)
     End Sub
     ''' <summary>
-    ''' Same sequence as the Vibe2 lower limit, including the CInt rounding in the floor check.
+    ''' Same sequence as the Vibe2 lower limit.
     ''' </summary>
     Private Sub txt_Low_Vibe5_GameLimits_NEW_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Low_Vibe5_GameLimits.TextChanged
 
@@ -338,7 +335,7 @@ Partial Public Class frm_HiLow
         End If
 
         If txt_Low_Vibe5_GameLimits.Text <> "" And IsNumeric(txt_Low_Vibe5_GameLimits.Text) = True Then
-            If CInt(txt_Low_Vibe5_GameLimits.Text) < -1 Then
+            If CDbl(txt_Low_Vibe5_GameLimits.Text) < -1 Then
                 txt_Low_Vibe5_GameLimits.Text = "-1"
                 txt_Low_Vibe5_GameLimits.Select(txt_Low_Vibe5_GameLimits.Text.Length, 0)
             End If
@@ -355,7 +352,7 @@ Partial Public Class frm_HiLow
         e.Handled = AdminValid_Low(e.KeyChar)
     End Sub
     ''' <summary>
-    ''' Same sequence as the Vibe2 lower limit, including the CInt rounding in the floor check.
+    ''' Same sequence as the Vibe2 lower limit.
     ''' </summary>
     Private Sub txt_Low_Vibe6_GameLimits_NEW_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Low_Vibe6_GameLimits.TextChanged
 
@@ -376,7 +373,7 @@ Partial Public Class frm_HiLow
         End If
 
         If txt_Low_Vibe6_GameLimits.Text <> "" And IsNumeric(txt_Low_Vibe6_GameLimits.Text) = True Then
-            If CInt(txt_Low_Vibe6_GameLimits.Text) < -1 Then
+            If CDbl(txt_Low_Vibe6_GameLimits.Text) < -1 Then
                 txt_Low_Vibe6_GameLimits.Text = "-1"
                 txt_Low_Vibe6_GameLimits.Select(txt_Low_Vibe6_GameLimits.Text.Length, 0)
             End If
@@ -392,7 +389,7 @@ Partial Public Class frm_HiLow
         e.Handled = AdminValid_Low(e.KeyChar)
     End Sub
     ''' <summary>
-    ''' Same sequence as the Vibe2 lower limit, including the CInt rounding in the floor check.
+    ''' Same sequence as the Vibe2 lower limit.
     ''' </summary>
     Private Sub txt_Low_Vibe7_GameLimits_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Low_Vibe7_GameLimits.TextChanged
 
@@ -413,7 +410,7 @@ Partial Public Class frm_HiLow
         End If
 
         If txt_Low_Vibe7_GameLimits.Text <> "" And IsNumeric(txt_Low_Vibe7_GameLimits.Text) = True Then
-            If CInt(txt_Low_Vibe7_GameLimits.Text) < -1 Then
+            If CDbl(txt_Low_Vibe7_GameLimits.Text) < -1 Then
                 txt_Low_Vibe7_GameLimits.Text = "-1"
                 txt_Low_Vibe7_GameLimits.Select(txt_Low_Vibe7_GameLimits.Text.Length, 0)
             End If
@@ -429,7 +426,7 @@ Partial Public Class frm_HiLow
         e.Handled = AdminValid_Low(e.KeyChar)
     End Sub
     ''' <summary>
-    ''' Same sequence as the Vibe2 lower limit, including the CInt rounding in the floor check.
+    ''' Same sequence as the Vibe2 lower limit.
     ''' </summary>
     Private Sub txt_Low_Vibe8_GameLimits_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Low_Vibe8_GameLimits.TextChanged
 
@@ -450,7 +447,7 @@ Partial Public Class frm_HiLow
         End If
 
         If txt_Low_Vibe8_GameLimits.Text <> "" And IsNumeric(txt_Low_Vibe8_GameLimits.Text) = True Then
-            If CInt(txt_Low_Vibe8_GameLimits.Text) < -1 Then
+            If CDbl(txt_Low_Vibe8_GameLimits.Text) < -1 Then
                 txt_Low_Vibe8_GameLimits.Text = "-1"
                 txt_Low_Vibe8_GameLimits.Select(txt_Low_Vibe8_GameLimits.Text.Length, 0)
             End If
@@ -466,7 +463,7 @@ Partial Public Class frm_HiLow
         e.Handled = AdminValid_Low(e.KeyChar)
     End Sub
     ''' <summary>
-    ''' Same sequence as the Vibe2 lower limit, including the CInt rounding in the floor check.
+    ''' Same sequence as the Vibe2 lower limit.
     ''' </summary>
     Private Sub txt_Low_Vibe9_GameLimits_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Low_Vibe9_GameLimits.TextChanged
 
@@ -487,7 +484,7 @@ Partial Public Class frm_HiLow
         End If
 
         If txt_Low_Vibe9_GameLimits.Text <> "" And IsNumeric(txt_Low_Vibe9_GameLimits.Text) = True Then
-            If CInt(txt_Low_Vibe9_GameLimits.Text) < -1 Then
+            If CDbl(txt_Low_Vibe9_GameLimits.Text) < -1 Then
                 txt_Low_Vibe9_GameLimits.Text = "-1"
                 txt_Low_Vibe9_GameLimits.Select(txt_Low_Vibe9_GameLimits.Text.Length, 0)
             End If

@@ -18,9 +18,9 @@ Partial Public Class frm_HiLow
 
             Dim objReader As New System.IO.StreamReader(HiLowPath)
             Dim SerializedString As String = objReader.ReadToEnd()
+            objReader.Close()
             ' The deserialized object must be a GameHiLow, or the cast throws.
             MyGameHiLow = CType(DeSerializeString(SerializedString, "GameHiLow"), GameHiLow)
-            objReader.Close()
 
         Else
 

@@ -164,6 +164,19 @@ Public Class SettingsTests
             Assert.Equal(9.0, MyGameHiLow._Vibe1Hi)
             Assert.Equal(9.0, CType(DeSerializeString(File.ReadAllText(Path("HiLowProfiles", "GameD_HiLow.cfg")), "GameHiLow"), GameHiLow)._Vibe1Hi)
             OnUi(Sub()
+                     ' A typed Low limit keeps to its floor of -1, and a long number stands. An empty
+                     ' limit on any channel keeps Save off.
+                     For Channel As Integer = 2 To 9
+                         Dim Low As Control = HiLow.Controls.Find("txt_Low_Vibe" & Channel & "_GameLimits", True)(0)
+                         Low.Text = "-1.4"
+                         Assert.Equal("-1", Low.Text)
+                         Low.Text = "99999999999"
+                         Assert.Equal("99999999999", Low.Text)
+                         Low.Text = ""
+                         Assert.False(HiLow.btn_SaveNewLimits.Enabled, Low.Name)
+                         Low.Text = "0"
+                         Assert.True(HiLow.btn_SaveNewLimits.Enabled, Low.Name)
+                     Next
                      Raise(HiLow.btn_ClearHiLowLimits, "OnClick")
                      Assert.Equal("0", HiLow.txt_Hi_Vibe1_GameLimits.Text)
                      Raise(HiLow.btn_CaptureHiLowLimits, "OnClick")
