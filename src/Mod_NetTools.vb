@@ -276,10 +276,8 @@ Public Module Mod_NetTools
 
             Case Else
 
-                Dim EmptyString As String = ""
-
                 FileWriter.Close()
-                Return EmptyString
+                Return ""
 
         End Select
 

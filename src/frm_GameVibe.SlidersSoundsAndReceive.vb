@@ -375,7 +375,6 @@ Partial Public Class frm_GameVibe
 
         Try
             Dim bytesIN As Byte() = GameManagerClient.Receive(GameManagerRemoteIpEndPoint)
-            Dim GameManagerReceiveBitArray As New BitArray(bytesIN)
             ' ASCII decoding turns every byte above 127 into "?".
             Dim GameManagerReceiveString As String = Encoding.ASCII.GetString(bytesIN)
 
@@ -406,7 +405,6 @@ Partial Public Class frm_GameVibe
 
         Try
             Dim bytesIN As Byte() = GameEngineClient.Receive(GameManagerRemoteIpEndPoint)
-            Dim GameEngineReceiveBitArray As New BitArray(bytesIN)
             Dim GameEngineReceiveString As String = Encoding.ASCII.GetString(bytesIN)
 
             Dim d As New SetTextCallback(AddressOf GameEngineDeSerializeInput)

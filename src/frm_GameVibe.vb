@@ -156,10 +156,7 @@ Partial Public Class frm_GameVibe
         Try
             Dim GameVibeData As New UdpClient
             GameVibeData.Connect(GameManagersIpAddress, 65527)
-            ' The empty array is replaced on the next line; only the ASCII bytes of the command
-            ' are sent.
-            Dim GameListCommand(-1) As Byte
-            GameListCommand = System.Text.ASCIIEncoding.ASCII.GetBytes("GameList_GameVibe")
+            Dim GameListCommand As Byte() = System.Text.ASCIIEncoding.ASCII.GetBytes("GameList_GameVibe")
             ' This is a single UDP datagram to port 65527 with no reply awaited. Any failure, such
             ' as an unset or invalid address, is ignored.
             GameVibeData.Send(GameListCommand, GameListCommand.Length)
@@ -194,11 +191,9 @@ Partial Public Class frm_GameVibe
             Dim reader As New StreamReader(LastState_FileName)
             TextIn = reader.ReadToEnd
             reader.Close()
-            Dim Class_TypeCast_var As Object = DeSerializeString(TextIn, "SoundCard_Settings")
-            Dim SoundCard_Settings_Temp As New SoundCard_Settings
             ' A missing file leaves SoundCard1 unchanged. A file that deserializes to Nothing
             ' gives a default SoundCard_Settings.
-            SoundCard1 = If(Class_TypeCast_var Is Nothing, SoundCard_Settings_Temp, CType(Class_TypeCast_var, SoundCard_Settings))
+            SoundCard1 = DeSerializeString(TextIn, "SoundCard_Settings")
         End If
         LastState_FileName = SavePath_GameVibe & "\SoundCardSettings2.cfg"
         If File.Exists(LastState_FileName) Then
@@ -208,9 +203,7 @@ Partial Public Class frm_GameVibe
             TextIn2 = reader2.ReadToEnd
             reader2.Close()
 
-            Dim Class_TypeCast_var As Object = DeSerializeString(TextIn2, "SoundCard_Settings")
-            Dim SoundCard_Settings_Temp As New SoundCard_Settings
-            SoundCard2 = If(Class_TypeCast_var Is Nothing, SoundCard_Settings_Temp, CType(Class_TypeCast_var, SoundCard_Settings))
+            SoundCard2 = DeSerializeString(TextIn2, "SoundCard_Settings")
 
         End If
 
@@ -318,10 +311,8 @@ Partial Public Class frm_GameVibe
             Dim reader As New StreamReader(LastState_FileName)
             TextIn = reader.ReadToEnd
             reader.Close()
-            Dim Class_TypeCast_var As Object = DeSerializeString(TextIn, "VibeIDs_Settings")
-            Dim VibIDSettings_Temp As New VibIDSettings
             ' A file that deserializes to Nothing gives a default VibIDSettings instead.
-            VibeIDs = If(Class_TypeCast_var Is Nothing, VibIDSettings_Temp, CType(Class_TypeCast_var, VibIDSettings))
+            VibeIDs = DeSerializeString(TextIn, "VibeIDs_Settings")
             Is_3DSoundCard1 = VibeIDs._Location1
             Is_3DSoundCard2 = VibeIDs._Location2
         End If
@@ -566,11 +557,9 @@ Partial Public Class frm_GameVibe
                 Dim TextIn As String
                 TextIn = reader.ReadToEnd
                 reader.Close()
-                Dim Class_TypeCast_var As Object = DeSerializeString(TextIn, "GameLabels")
-                Dim GameLabels_temp As New GameLabels
                 ' A file that deserializes to Nothing gives an empty GameLabels, whose values are
                 ' then written to the labels.
-                MyGameLabels = If(Class_TypeCast_var Is Nothing, GameLabels_temp, CType(Class_TypeCast_var, GameLabels))
+                MyGameLabels = DeSerializeString(TextIn, "GameLabels")
 
                 'Load the values into the labels
                 lbl_GameVibe1.Text = MyGameLabels._Vibe_01

@@ -19,11 +19,9 @@ Public Class Note
 
     Public Sub New()
 
-        Dim int As Integer = System.Environment.OSVersion.Version.Major
-
         ' Only major version 5 loads DirectSound; every other version, older or newer, loads
         ' XAudio2. A failed load ends the process, so the plugin is never Nothing after this.
-        If int = 5 Then
+        If System.Environment.OSVersion.Version.Major = 5 Then
             _GameVibe_SoundEngine.load_GameDashPlugin("DirectSound")
         Else
             _GameVibe_SoundEngine.load_GameDashPlugin("XAudio2")
