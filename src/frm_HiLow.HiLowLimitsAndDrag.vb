@@ -17,18 +17,18 @@ Partial Public Class frm_HiLow
 #Region "Hi Vibe Game Limits"
 
     ''' <summary>
-    ''' A key is dropped when AdminValid_Hi returns True, because setting e.Handled keeps the
+    ''' A key is dropped when IsRejectedKey_Hi returns True, because setting e.Handled keeps the
     ''' character out of the box.
     ''' </summary>
-    Private Sub txt_Hi_Vibe6_GameLimits_NEW_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_Hi_Vibe6_GameLimits.KeyPress
-        e.Handled = AdminValid_Hi(e.KeyChar)
+    Private Sub txt_Hi_Vibe6_GameLimits_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_Hi_Vibe6_GameLimits.KeyPress
+        e.Handled = IsRejectedKey_Hi(e.KeyChar)
     End Sub
     ''' <summary>
     ''' Assigning Text inside this handler raises TextChanged again. Every replacement value ("0.",
     ''' "0") passes all the checks below, so that nested run changes nothing and the recursion ends
     ''' there.
     ''' </summary>
-    Private Sub txt_Hi_Vibe6_GameLimits_NEW_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Hi_Vibe6_GameLimits.TextChanged
+    Private Sub txt_Hi_Vibe6_GameLimits_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Hi_Vibe6_GameLimits.TextChanged
 
         ' A lone "." becomes "0." so the decimal point typed first is kept and the text stays
         ' numeric.
@@ -61,7 +61,7 @@ Partial Public Class frm_HiLow
     ''' Same rules as the Vibe6 upper limit.
     ''' </summary>
     Private Sub txt_Hi_Vibe7_GameLimits_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_Hi_Vibe7_GameLimits.KeyPress
-        e.Handled = AdminValid_Hi(e.KeyChar)
+        e.Handled = IsRejectedKey_Hi(e.KeyChar)
     End Sub
     ''' <summary>
     ''' Same sequence as the Vibe6 upper limit: "." becomes "0.", non-numeric text becomes "0", and
@@ -92,7 +92,7 @@ Partial Public Class frm_HiLow
     ''' Same rules as the Vibe6 upper limit.
     ''' </summary>
     Private Sub txt_Hi_Vibe8_GameLimits_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_Hi_Vibe8_GameLimits.KeyPress
-        e.Handled = AdminValid_Hi(e.KeyChar)
+        e.Handled = IsRejectedKey_Hi(e.KeyChar)
     End Sub
     ''' <summary>
     ''' Same sequence as the Vibe6 upper limit.
@@ -122,7 +122,7 @@ Partial Public Class frm_HiLow
     ''' Same rules as the Vibe6 upper limit.
     ''' </summary>
     Private Sub txt_Hi_Vibe9_GameLimits_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_Hi_Vibe9_GameLimits.KeyPress
-        e.Handled = AdminValid_Hi(e.KeyChar)
+        e.Handled = IsRejectedKey_Hi(e.KeyChar)
     End Sub
     ''' <summary>
     ''' Same sequence as the Vibe6 upper limit.
@@ -152,16 +152,16 @@ Partial Public Class frm_HiLow
 
 #Region "Low Vibe Game Limits"
     ''' <summary>
-    ''' A key is dropped when AdminValid_Low returns True.
+    ''' A key is dropped when IsRejectedKey_Low returns True.
     ''' </summary>
-    Private Sub txt_Low_Vibe1_GameLimits_NEW_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_Low_Vibe1_GameLimits.KeyPress
-        e.Handled = AdminValid_Low(e.KeyChar)
+    Private Sub txt_Low_Vibe1_GameLimits_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_Low_Vibe1_GameLimits.KeyPress
+        e.Handled = IsRejectedKey_Low(e.KeyChar)
     End Sub
     ''' <summary>
     ''' Lower limits allow one leading minus sign and a floor of -1. Each reset below re-enters this
     ''' handler with a value that passes every check: "0.", "0", "-" or "-1".
     ''' </summary>
-    Private Sub txt_Low_Vibe1_GameLimits_NEW_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Low_Vibe1_GameLimits.TextChanged
+    Private Sub txt_Low_Vibe1_GameLimits_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Low_Vibe1_GameLimits.TextChanged
 
         If txt_Low_Vibe1_GameLimits.Text = "." Then
             txt_Low_Vibe1_GameLimits.Text = "0."
@@ -198,13 +198,13 @@ Partial Public Class frm_HiLow
     ''' <summary>
     ''' Same rules as the Vibe1 lower limit.
     ''' </summary>
-    Private Sub txt_Low_Vibe2_GameLimits_NEW_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_Low_Vibe2_GameLimits.KeyPress
-        e.Handled = AdminValid_Low(e.KeyChar)
+    Private Sub txt_Low_Vibe2_GameLimits_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_Low_Vibe2_GameLimits.KeyPress
+        e.Handled = IsRejectedKey_Low(e.KeyChar)
     End Sub
     ''' <summary>
     ''' Same sequence as the Vibe1 lower limit.
     ''' </summary>
-    Private Sub txt_Low_Vibe2_GameLimits_NEW_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Low_Vibe2_GameLimits.TextChanged
+    Private Sub txt_Low_Vibe2_GameLimits_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Low_Vibe2_GameLimits.TextChanged
 
         If txt_Low_Vibe2_GameLimits.Text = "." Then
             txt_Low_Vibe2_GameLimits.Text = "0."
@@ -236,13 +236,13 @@ Partial Public Class frm_HiLow
     ''' <summary>
     ''' Same rules as the Vibe1 lower limit.
     ''' </summary>
-    Private Sub txt_Low_Vibe3_GameLimits_NEW_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_Low_Vibe3_GameLimits.KeyPress
-        e.Handled = AdminValid_Low(e.KeyChar)
+    Private Sub txt_Low_Vibe3_GameLimits_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_Low_Vibe3_GameLimits.KeyPress
+        e.Handled = IsRejectedKey_Low(e.KeyChar)
     End Sub
     ''' <summary>
     ''' Same sequence as the Vibe2 lower limit.
     ''' </summary>
-    Private Sub txt_Low_Vibe3_GameLimits_NEW_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Low_Vibe3_GameLimits.TextChanged
+    Private Sub txt_Low_Vibe3_GameLimits_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Low_Vibe3_GameLimits.TextChanged
 
         If txt_Low_Vibe3_GameLimits.Text = "." Then
             txt_Low_Vibe3_GameLimits.Text = "0."
@@ -273,13 +273,13 @@ Partial Public Class frm_HiLow
     ''' <summary>
     ''' Same rules as the Vibe1 lower limit.
     ''' </summary>
-    Private Sub txt_Low_Vibe4_GameLimits_NEW_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_Low_Vibe4_GameLimits.KeyPress
-        e.Handled = AdminValid_Low(e.KeyChar)
+    Private Sub txt_Low_Vibe4_GameLimits_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_Low_Vibe4_GameLimits.KeyPress
+        e.Handled = IsRejectedKey_Low(e.KeyChar)
     End Sub
     ''' <summary>
     ''' Same sequence as the Vibe2 lower limit.
     ''' </summary>
-    Private Sub txt_Low_Vibe4_GameLimits_NEW_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Low_Vibe4_GameLimits.TextChanged
+    Private Sub txt_Low_Vibe4_GameLimits_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Low_Vibe4_GameLimits.TextChanged
 
         If txt_Low_Vibe4_GameLimits.Text = "." Then
             txt_Low_Vibe4_GameLimits.Text = "0."
@@ -310,13 +310,13 @@ Partial Public Class frm_HiLow
     ''' <summary>
     ''' Same rules as the Vibe1 lower limit.
     ''' </summary>
-    Private Sub txt_Low_Vibe5_GameLimits_NEW_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_Low_Vibe5_GameLimits.KeyPress
-        e.Handled = AdminValid_Low(e.KeyChar)
+    Private Sub txt_Low_Vibe5_GameLimits_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_Low_Vibe5_GameLimits.KeyPress
+        e.Handled = IsRejectedKey_Low(e.KeyChar)
     End Sub
     ''' <summary>
     ''' Same sequence as the Vibe2 lower limit.
     ''' </summary>
-    Private Sub txt_Low_Vibe5_GameLimits_NEW_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Low_Vibe5_GameLimits.TextChanged
+    Private Sub txt_Low_Vibe5_GameLimits_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Low_Vibe5_GameLimits.TextChanged
 
         If txt_Low_Vibe5_GameLimits.Text = "." Then
             txt_Low_Vibe5_GameLimits.Text = "0."
@@ -348,13 +348,13 @@ Partial Public Class frm_HiLow
     ''' <summary>
     ''' Same rules as the Vibe1 lower limit.
     ''' </summary>
-    Private Sub txt_Low_Vibe6_GameLimits_NEW_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_Low_Vibe6_GameLimits.KeyPress
-        e.Handled = AdminValid_Low(e.KeyChar)
+    Private Sub txt_Low_Vibe6_GameLimits_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_Low_Vibe6_GameLimits.KeyPress
+        e.Handled = IsRejectedKey_Low(e.KeyChar)
     End Sub
     ''' <summary>
     ''' Same sequence as the Vibe2 lower limit.
     ''' </summary>
-    Private Sub txt_Low_Vibe6_GameLimits_NEW_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Low_Vibe6_GameLimits.TextChanged
+    Private Sub txt_Low_Vibe6_GameLimits_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Low_Vibe6_GameLimits.TextChanged
 
         If txt_Low_Vibe6_GameLimits.Text = "." Then
             txt_Low_Vibe6_GameLimits.Text = "0."
@@ -386,7 +386,7 @@ Partial Public Class frm_HiLow
     ''' Same rules as the Vibe1 lower limit.
     ''' </summary>
     Private Sub txt_Low_Vibe7_GameLimits_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_Low_Vibe7_GameLimits.KeyPress
-        e.Handled = AdminValid_Low(e.KeyChar)
+        e.Handled = IsRejectedKey_Low(e.KeyChar)
     End Sub
     ''' <summary>
     ''' Same sequence as the Vibe2 lower limit.
@@ -423,7 +423,7 @@ Partial Public Class frm_HiLow
     ''' Same rules as the Vibe1 lower limit.
     ''' </summary>
     Private Sub txt_Low_Vibe8_GameLimits_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_Low_Vibe8_GameLimits.KeyPress
-        e.Handled = AdminValid_Low(e.KeyChar)
+        e.Handled = IsRejectedKey_Low(e.KeyChar)
     End Sub
     ''' <summary>
     ''' Same sequence as the Vibe2 lower limit.
@@ -460,7 +460,7 @@ Partial Public Class frm_HiLow
     ''' Same rules as the Vibe1 lower limit.
     ''' </summary>
     Private Sub txt_Low_Vibe9_GameLimits_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_Low_Vibe9_GameLimits.KeyPress
-        e.Handled = AdminValid_Low(e.KeyChar)
+        e.Handled = IsRejectedKey_Low(e.KeyChar)
     End Sub
     ''' <summary>
     ''' Same sequence as the Vibe2 lower limit.
@@ -507,11 +507,11 @@ Partial Public Class frm_HiLow
     ''' <summary>
     ''' Only the vertical grab offset is taken here, as the cursor's screen Y minus the window top.
     ''' </summary>
-    Private Sub frm_Admin_Window_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
+    Private Sub frm_HiLow_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
         frm_drag = True
         frm_mousey = Cursor.Position.Y - Me.Top
     End Sub
-    Private Sub frm_Admin_Window_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
+    Private Sub frm_HiLow_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
         If frm_drag Then
             ' The window keeps the same vertical distance from the cursor that it had at
             ' MouseDown.
@@ -525,7 +525,7 @@ Partial Public Class frm_HiLow
             frm_point = PointToClient(MousePosition)
         End If
     End Sub
-    Private Sub frm_Admin_Window_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
+    Private Sub frm_HiLow_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
         frm_drag = False
     End Sub
     ''' <summary>

@@ -230,7 +230,7 @@ Partial Public Class frm_HiLow
         End If
 
         ' Capture is enabled only after the chosen game's limits are loaded.
-        Call Load_HiLow_AW(cbo_GameSelected.SelectedItem.ToString)
+        Call Load_HiLow(cbo_GameSelected.SelectedItem.ToString)
         btn_CaptureHiLowLimits.Enabled = True
     End Sub
     ''' <summary>
@@ -416,8 +416,8 @@ Partial Public Class frm_HiLow
 
     End Sub
     'Tricks : Only allow number,"." and delete
-    Private Function AdminValid_Low(ByVal MyChar As Char) As Boolean
-        ' The result is inverted: True means reject the key. Handlers assign it to e.Handled,
+    Private Function IsRejectedKey_Low(ByVal MyChar As Char) As Boolean
+        ' True means reject the key. Handlers assign it to e.Handled,
         ' which drops the character before it reaches the box. This version also lets a minus sign
         ' through.
         If Char.IsDigit(MyChar) = True Or MyChar = "." Or MyChar = Convert.ToChar(Keys.Back) Or MyChar = "-" Then
@@ -426,7 +426,7 @@ Partial Public Class frm_HiLow
             Return True
         End If
     End Function
-    Private Function AdminValid_Hi(ByVal MyChar As Char) As Boolean
+    Private Function IsRejectedKey_Hi(ByVal MyChar As Char) As Boolean
         ' Returns True, meaning "block", for anything but a digit, a point or backspace. KeyPress
         ' does not see pasted text, so the TextChanged handlers check the whole value again.
         If Char.IsDigit(MyChar) = True Or MyChar = "." Or MyChar = Convert.ToChar(Keys.Back) Then
@@ -439,15 +439,15 @@ Partial Public Class frm_HiLow
     ''' <summary>
     ''' Filters typed characters in the Hi limit field for channel 1.
     ''' </summary>
-    Private Sub txt_Hi_Vibe1_GameLimits_NEW_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_Hi_Vibe1_GameLimits.KeyPress
-        e.Handled = AdminValid_Hi(e.KeyChar)
+    Private Sub txt_Hi_Vibe1_GameLimits_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_Hi_Vibe1_GameLimits.KeyPress
+        e.Handled = IsRejectedKey_Hi(e.KeyChar)
     End Sub
     ''' <summary>
     ''' Normalises the Hi limit text for channel 1 after any change, typed or pasted, and then
     ''' refreshes Save. Setting Text here re-enters this handler. Every value it writes ("0." or
     ''' "0") passes all the checks, so the second pass changes nothing.
     ''' </summary>
-    Private Sub txt_Hi_Vibe1_GameLimits_NEW_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Hi_Vibe1_GameLimits.TextChanged
+    Private Sub txt_Hi_Vibe1_GameLimits_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Hi_Vibe1_GameLimits.TextChanged
         ' A lone point becomes "0." so the field keeps a leading digit.
         If txt_Hi_Vibe1_GameLimits.Text = "." Then
             txt_Hi_Vibe1_GameLimits.Text = "0."
@@ -475,14 +475,14 @@ Partial Public Class frm_HiLow
         Call SetSaveButton()
     End Sub
 
-    Private Sub txt_Hi_Vibe2_GameLimits_NEW_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_Hi_Vibe2_GameLimits.KeyPress
-        e.Handled = AdminValid_Hi(e.KeyChar)
+    Private Sub txt_Hi_Vibe2_GameLimits_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_Hi_Vibe2_GameLimits.KeyPress
+        e.Handled = IsRejectedKey_Hi(e.KeyChar)
     End Sub
     ''' <summary>
     ''' Normalises the Hi limit text for channel 2 in the same order as channel 1: a lone point,
     ''' then non-numeric text, then the sign check. Afterwards it refreshes Save.
     ''' </summary>
-    Private Sub txt_Hi_Vibe2_GameLimits_NEW_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Hi_Vibe2_GameLimits.TextChanged
+    Private Sub txt_Hi_Vibe2_GameLimits_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Hi_Vibe2_GameLimits.TextChanged
         If txt_Hi_Vibe2_GameLimits.Text = "." Then
             ' The caret is moved to the end for the same reason as in channel 1, so typing
             ' continues after "0.".
@@ -504,14 +504,14 @@ Partial Public Class frm_HiLow
         Call SetSaveButton()
     End Sub
 
-    Private Sub txt_Hi_Vibe3_GameLimits_NEW_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_Hi_Vibe3_GameLimits.KeyPress
-        e.Handled = AdminValid_Hi(e.KeyChar)
+    Private Sub txt_Hi_Vibe3_GameLimits_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_Hi_Vibe3_GameLimits.KeyPress
+        e.Handled = IsRejectedKey_Hi(e.KeyChar)
     End Sub
     ''' <summary>
     ''' Normalises the Hi limit text for channel 3, following the same steps and re-entry rule as
     ''' channel 2.
     ''' </summary>
-    Private Sub txt_Hi_Vibe3_GameLimits_NEW_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Hi_Vibe3_GameLimits.TextChanged
+    Private Sub txt_Hi_Vibe3_GameLimits_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Hi_Vibe3_GameLimits.TextChanged
         If txt_Hi_Vibe3_GameLimits.Text = "." Then
             txt_Hi_Vibe3_GameLimits.Text = "0."
             txt_Hi_Vibe3_GameLimits.Select(txt_Hi_Vibe3_GameLimits.Text.Length, 0)
@@ -531,14 +531,14 @@ Partial Public Class frm_HiLow
         Call SetSaveButton()
     End Sub
 
-    Private Sub txt_Hi_Vibe4_GameLimits_NEW_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_Hi_Vibe4_GameLimits.KeyPress
-        e.Handled = AdminValid_Hi(e.KeyChar)
+    Private Sub txt_Hi_Vibe4_GameLimits_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_Hi_Vibe4_GameLimits.KeyPress
+        e.Handled = IsRejectedKey_Hi(e.KeyChar)
     End Sub
     ''' <summary>
     ''' Normalises the Hi limit text for channel 4, following the same steps and re-entry rule as
     ''' channel 2.
     ''' </summary>
-    Private Sub txt_Hi_Vibe4_GameLimits_NEW_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Hi_Vibe4_GameLimits.TextChanged
+    Private Sub txt_Hi_Vibe4_GameLimits_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Hi_Vibe4_GameLimits.TextChanged
         If txt_Hi_Vibe4_GameLimits.Text = "." Then
             txt_Hi_Vibe4_GameLimits.Text = "0."
             txt_Hi_Vibe4_GameLimits.Select(txt_Hi_Vibe4_GameLimits.Text.Length, 0)
@@ -558,14 +558,14 @@ Partial Public Class frm_HiLow
         Call SetSaveButton()
     End Sub
 
-    Private Sub txt_Hi_Vibe5_GameLimits_NEW_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_Hi_Vibe5_GameLimits.KeyPress
-        e.Handled = AdminValid_Hi(e.KeyChar)
+    Private Sub txt_Hi_Vibe5_GameLimits_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_Hi_Vibe5_GameLimits.KeyPress
+        e.Handled = IsRejectedKey_Hi(e.KeyChar)
     End Sub
     ''' <summary>
     ''' Normalises the Hi limit text for channel 5, following the same steps and re-entry rule as
     ''' channel 2.
     ''' </summary>
-    Private Sub txt_Hi_Vibe5_GameLimits_NEW_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Hi_Vibe5_GameLimits.TextChanged
+    Private Sub txt_Hi_Vibe5_GameLimits_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Hi_Vibe5_GameLimits.TextChanged
         If txt_Hi_Vibe5_GameLimits.Text = "." Then
             txt_Hi_Vibe5_GameLimits.Text = "0."
             txt_Hi_Vibe5_GameLimits.Select(txt_Hi_Vibe5_GameLimits.Text.Length, 0)

@@ -141,8 +141,8 @@ Partial Public Class frm_HiLow
             txt_Low_Vibe8_GameLimits.Enabled = False
             txt_Hi_Vibe9_GameLimits.Enabled = False
             txt_Low_Vibe9_GameLimits.Enabled = False
-            '   Load Orig HiLow_AW
-            Load_HiLow_AW(cbo_GameSelected.SelectedItem.ToString.Replace(" ", ""))
+            '   Load Orig HiLow
+            Load_HiLow(cbo_GameSelected.SelectedItem.ToString.Replace(" ", ""))
         End If
     End Sub
 
@@ -187,7 +187,7 @@ Partial Public Class frm_HiLow
         _FileWriter.Close()
 
         ' Reloads from the file just written, so the limits in use match what was saved.
-        Load_HiLow_AW(_Temp._GameName)
+        Load_HiLow(_Temp._GameName)
     End Sub
 
     ''' <summary>

@@ -5,7 +5,7 @@ Partial Public Class frm_HiLow
     ''' Loads the per-game high and low limits for all nine channels into MyGameHiLow and shows them
     ''' in the limit text boxes.
     ''' </summary>
-    Sub Load_HiLow_AW(ByVal GameName As String)
+    Sub Load_HiLow(ByVal GameName As String)
 
         ' Only spaces are stripped before the name is used in the path. For example, "My Game"
         ' maps to HiLowProfiles\MyGame_HiLow.cfg and shares that file with "MyGame". Any other
