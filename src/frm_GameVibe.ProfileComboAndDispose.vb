@@ -10,7 +10,7 @@ Partial Public Class frm_GameVibe
         If cbo_GameNameList.SelectedItem.ToString <> "-" And cb_SelectedProfile_ProfileEditor.SelectedItem.ToString <> "-" Then
             GameProfileChanged(cbo_GameNameList.SelectedItem.ToString)
             ' While the game manager's game runs, the chosen profile is linked to its profile.
-            If GameStarted Then SaveGM_Link(cbo_GameNameList.Text, GameManger_ProfileName, cb_SelectedProfile_ProfileEditor.Text)
+            If GameStarted Then SaveGM_Link(cbo_GameNameList.Text, GameManager_ProfileName, cb_SelectedProfile_ProfileEditor.Text)
         End If
     End Sub
     Private Sub lbl_GameVibe1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbl_GameVibe1.TextChanged

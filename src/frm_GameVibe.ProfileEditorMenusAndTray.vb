@@ -230,7 +230,7 @@ Partial Public Class frm_GameVibe
     ''' OutputVibeType is matched lowercased, while Output3D is matched case-sensitively against
     ''' "FL", "FR", "RL" and "RR".
     ''' </summary>
-    Private Sub AddToFinalOutut(ByVal Input As String, ByVal OutputVibeType As String, ByVal InputNumber As Integer,
+    Private Sub AddToFinalOutput(ByVal Input As String, ByVal OutputVibeType As String, ByVal InputNumber As Integer,
                                 Optional ByVal Output3D As String = "")
         'This function allows for additional vibe data to modify the data of the first vibe..
         Dim Temp As String = "0.0"

@@ -17,7 +17,7 @@ Partial Public Class frm_GameVibe
 
     Private GameManagerRemoteIpEndPoint As IPEndPoint
 
-    Private GameManger_ProfileName As String
+    Private GameManager_ProfileName As String
 
     Friend WithEvents cb_SelectedProfile_ProfileEditor As System.Windows.Forms.ComboBox
 
@@ -437,7 +437,7 @@ Partial Public Class frm_GameVibe
                 ' name "Foo" and the profile "Bar". With fewer fields this line throws, the empty
                 ' Catch swallows it, and nothing is changed. A colon inside the name shifts every
                 ' later field.
-                GameManger_ProfileName = GameName_Data(3)
+                GameManager_ProfileName = GameName_Data(3)
 
                 ' Saves the profile under the current game name before the name changes, so edits
                 ' are not lost. The "-" entry means no game, and nothing is saved for it.
@@ -449,7 +449,7 @@ Partial Public Class frm_GameVibe
 
                 ' The GameVibe profile linked to the game manager's profile is selected and loaded.
                 If cbo_GameNameList.Text <> "-" And cbo_GameNameList.Text.Replace(" ", "") = GameName_Data(1) Then
-                    cb_SelectedProfile_ProfileEditor.SelectedItem = GetGM_Link(cbo_GameNameList.Text, GameManger_ProfileName)
+                    cb_SelectedProfile_ProfileEditor.SelectedItem = GetGM_Link(cbo_GameNameList.Text, GameManager_ProfileName)
                     GameProfileChanged(cbo_GameNameList.Text)
                 End If
 

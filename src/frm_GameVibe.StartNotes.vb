@@ -126,19 +126,19 @@ Partial Public Class frm_GameVibe
             '***********************************************************************************************
             'Mute Control (only turn on if this vibe is already on and we have had a signal change
             '***********************************************************************************************
-            Dim Enable_SoundCard2 As Boolean = False
+            Dim Unmute_Vibe As Boolean = False
             ' Unmuting happens only when lbl_GameVibe1 reads exactly "GameVibe1". With any other
             ' text, the volume, button and mute flag stay as they were. The tunes above have
             ' already been started whichever way this check goes, and the input name below is
             ' still shown.
             If Me.lbl_GameVibe1.Text = "GameVibe1" Then
-                Enable_SoundCard2 = True
+                Unmute_Vibe = True
             End If
 
             ' The input name is shown whether or not the vibe is unmuted. It is also shown when
             ' neither card is in use. It reads the live value, which equals the copy just stored.
             frm_HiLow.lbl_Vibe1_Input.Text = MyGameVibeData_Combined._GameVibeData_01._Lable
-            If Enable_SoundCard2 = True Then
+            If Unmute_Vibe = True Then
                 ' Setting the scroll bar's Value throws ArgumentOutOfRangeException when 100 is
                 ' outside its Minimum to Maximum range. Any ValueChanged handler on the bar runs
                 ' during this assignment.
@@ -243,14 +243,14 @@ Partial Public Class frm_GameVibe
             '***********************************************************************************************
             'Mute Control (only turn on if this vibe is already on and we have had a signal change
             '***********************************************************************************************
-            Dim Enable_SoundCard2 As Boolean = False
+            Dim Unmute_Vibe As Boolean = False
             ' Unmuting for input 2 needs lbl_GameVibe2 to read exactly "GameVibe2".
             If Me.lbl_GameVibe2.Text = "GameVibe2" Then
-                Enable_SoundCard2 = True
+                Unmute_Vibe = True
             End If
             ' The input name is shown whether or not the vibe is unmuted.
             frm_HiLow.lbl_Vibe2_Input.Text = MyGameVibeData_Combined._GameVibeData_02._Lable
-            If Enable_SoundCard2 = True Then
+            If Unmute_Vibe = True Then
                 sb_Volume_GameVibe2.Value = 100
                 btn_GameVive2_OnOff.Tag = "On"
                 btn_GameVive2_OnOff.BackgroundImage = My.Resources.Speaker_Small_On
@@ -343,13 +343,13 @@ Partial Public Class frm_GameVibe
             '***********************************************************************************************
             'Mute Control (only turn on if this vibe is already on and we have had a signal change
             '***********************************************************************************************
-            Dim Enable_SoundCard2 As Boolean = False
+            Dim Unmute_Vibe As Boolean = False
             ' Unmuting for input 3 needs lbl_GameVibe3 to read exactly "GameVibe3".
             If Me.lbl_GameVibe3.Text = "GameVibe3" Then
-                Enable_SoundCard2 = True
+                Unmute_Vibe = True
             End If
             frm_HiLow.lbl_Vibe3_Input.Text = MyGameVibeData_Combined._GameVibeData_03._Lable
-            If Enable_SoundCard2 = True Then
+            If Unmute_Vibe = True Then
                 sb_Volume_GameVibe3.Value = 100
                 btn_GameVive3_OnOff.Tag = "On"
                 btn_GameVive3_OnOff.BackgroundImage = My.Resources.Speaker_Small_On
@@ -440,13 +440,13 @@ Partial Public Class frm_GameVibe
             '***********************************************************************************************
             'Mute Control (only turn on if this vibe is already on and we have had a signal change
             '***********************************************************************************************
-            Dim Enable_SoundCard2 As Boolean = False
+            Dim Unmute_Vibe As Boolean = False
             ' Unmuting for input 4 needs lbl_GameVibe4 to read exactly "GameVibe4".
             If Me.lbl_GameVibe4.Text = "GameVibe4" Then
-                Enable_SoundCard2 = True
+                Unmute_Vibe = True
             End If
             frm_HiLow.lbl_Vibe4_Input.Text = MyGameVibeData_Combined._GameVibeData_04._Lable
-            If Enable_SoundCard2 = True Then
+            If Unmute_Vibe = True Then
                 sb_Volume_GameVibe4.Value = 100
                 btn_GameVive4_OnOff.Tag = "On"
                 btn_GameVive4_OnOff.BackgroundImage = My.Resources.Speaker_Small_On
@@ -537,13 +537,13 @@ Partial Public Class frm_GameVibe
             '***********************************************************************************************
             'Mute Control (only turn on if this vibe is already on and we have had a signal change
             '***********************************************************************************************
-            Dim Enable_SoundCard2 As Boolean = False
+            Dim Unmute_Vibe As Boolean = False
             ' Unmuting for input 5 needs lbl_GameVibe5 to read exactly "GameVibe5".
             If Me.lbl_GameVibe5.Text = "GameVibe5" Then
-                Enable_SoundCard2 = True
+                Unmute_Vibe = True
             End If
             frm_HiLow.lbl_Vibe5_Input.Text = MyGameVibeData_Combined._GameVibeData_05._Lable
-            If Enable_SoundCard2 = True Then
+            If Unmute_Vibe = True Then
                 sb_Volume_GameVibe5.Value = 100
                 btn_GameVive5_OnOff.Tag = "On"
                 btn_GameVive5_OnOff.BackgroundImage = My.Resources.Speaker_Small_On
@@ -632,13 +632,13 @@ Partial Public Class frm_GameVibe
             '***********************************************************************************************
             'Mute Control (only turn on if this vibe is already on and we have had a signal change
             '***********************************************************************************************
-            Dim Enable_SoundCard2 As Boolean = False
+            Dim Unmute_Vibe As Boolean = False
             ' Unmuting for input 6 needs lbl_GameVibe6 to read exactly "GameVibe6".
             If Me.lbl_GameVibe6.Text = "GameVibe6" Then
-                Enable_SoundCard2 = True
+                Unmute_Vibe = True
             End If
             frm_HiLow.lbl_Vibe6_Input.Text = MyGameVibeData_Combined._GameVibeData_06._Lable
-            If Enable_SoundCard2 = True Then
+            If Unmute_Vibe = True Then
                 sb_Volume_GameVibe6.Value = 100
                 btn_GameVive6_OnOff.Tag = "On"
                 btn_GameVive6_OnOff.BackgroundImage = My.Resources.Speaker_Small_On
@@ -729,13 +729,13 @@ Partial Public Class frm_GameVibe
             '***********************************************************************************************
             'Mute Control (only turn on if this vibe is already on and we have had a signal change
             '***********************************************************************************************
-            Dim Enable_SoundCard2 As Boolean = False
+            Dim Unmute_Vibe As Boolean = False
             ' Unmuting for input 7 needs lbl_GameVibe7 to read exactly "GameVibe7".
             If Me.lbl_GameVibe7.Text = "GameVibe7" Then
-                Enable_SoundCard2 = True
+                Unmute_Vibe = True
             End If
             frm_HiLow.lbl_Vibe7_Input.Text = MyGameVibeData_Combined._GameVibeData_07._Lable
-            If Enable_SoundCard2 = True Then
+            If Unmute_Vibe = True Then
                 sb_Volume_GameVibe7.Value = 100
                 btn_GameVive7_OnOff.Tag = "On"
                 btn_GameVive7_OnOff.BackgroundImage = My.Resources.Speaker_Small_On
@@ -830,14 +830,14 @@ Partial Public Class frm_GameVibe
             '***********************************************************************************************
             'Mute Control (only turn on if this vibe is already on and we have had a signal change
             '***********************************************************************************************
-            Dim Enable_SoundCard2 As Boolean = False
+            Dim Unmute_Vibe As Boolean = False
             ' Unmuting for input 8 needs lbl_GameVibe8 to read exactly "GameVibe8".
             If Me.lbl_GameVibe8.Text = "GameVibe8" Then
-                Enable_SoundCard2 = True
+                Unmute_Vibe = True
             End If
 
             frm_HiLow.lbl_Vibe8_Input.Text = MyGameVibeData_Combined._GameVibeData_08._Lable
-            If Enable_SoundCard2 = True Then
+            If Unmute_Vibe = True Then
                 sb_Volume_GameVibe8.Value = 100
                 btn_GameVive8_OnOff.Tag = "On"
                 btn_GameVive8_OnOff.BackgroundImage = My.Resources.Speaker_Small_On
@@ -932,14 +932,14 @@ Partial Public Class frm_GameVibe
             '***********************************************************************************************
             'Mute Control (only turn on if this vibe is already on and we have had a signal change
             '***********************************************************************************************
-            Dim Enable_SoundCard2 As Boolean = False
+            Dim Unmute_Vibe As Boolean = False
             ' Unmuting for input 9 needs lbl_GameVibe9 to read exactly "GameVibe9".
             If Me.lbl_GameVibe9.Text = "GameVibe9" Then
-                Enable_SoundCard2 = True
+                Unmute_Vibe = True
             End If
 
             frm_HiLow.lbl_Vibe9_Input.Text = MyGameVibeData_Combined._GameVibeData_09._Lable
-            If Enable_SoundCard2 = True Then
+            If Unmute_Vibe = True Then
                 sb_Volume_GameVibe9.Value = 100
                 btn_GameVive9_OnOff.Tag = "On"
                 btn_GameVive9_OnOff.BackgroundImage = My.Resources.Speaker_Small_On

@@ -126,10 +126,10 @@ Partial Public Class frm_GameVibe
                     Dim Array() As String = Outputs._ButtKicker_1_Output.Substring(comma, Outputs._ButtKicker_1_Output.Length - comma).Split(":")
                     ' The number is the channel index and the last argument names the corner. The
                     ' empty tag used further down marks the channel's own value.
-                    AddToFinalOutut(Array(0), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_01._Lable, 1, "FL")
-                    AddToFinalOutut(Array(1), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_01._Lable, 1, "FR")
-                    AddToFinalOutut(Array(2), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_01._Lable, 1, "RL")
-                    AddToFinalOutut(Array(3), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_01._Lable, 1, "RR")
+                    AddToFinalOutput(Array(0), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_01._Lable, 1, "FL")
+                    AddToFinalOutput(Array(1), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_01._Lable, 1, "FR")
+                    AddToFinalOutput(Array(2), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_01._Lable, 1, "RL")
+                    AddToFinalOutput(Array(3), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_01._Lable, 1, "RR")
 
                     ' These are the shared combined corner fields, not per-channel ones. Every
                     ' channel that sends Chassis reads and overwrites the same four values.
@@ -142,12 +142,12 @@ Partial Public Class frm_GameVibe
                     ' The channel itself gets the largest of the four combined corner values as
                     ' they stand after the four calls above. For FL 0.2, FR 0.7, RL 0.1 and RR 0.4
                     ' it sends 0.7. ToString uses the current culture's decimal separator.
-                    AddToFinalOutut(HighValue.ToString, Mod_NetTools.MyGameVibeData_Combined._GameVibeData_01._Lable, 1, "")
+                    AddToFinalOutput(HighValue.ToString, Mod_NetTools.MyGameVibeData_Combined._GameVibeData_01._Lable, 1, "")
                 Else
                     ' The value text is passed on without checking it is numeric.
-                    AddToFinalOutut(Outputs._ButtKicker_1_Output.Substring(comma, Outputs._ButtKicker_1_Output.Length - comma), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_01._Lable, 1, "")
+                    AddToFinalOutput(Outputs._ButtKicker_1_Output.Substring(comma, Outputs._ButtKicker_1_Output.Length - comma), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_01._Lable, 1, "")
                 End If
-                ' The label is stored only after the AddToFinalOutut calls, so those calls get the
+                ' The label is stored only after the AddToFinalOutput calls, so those calls get the
                 ' label from the previous message on this channel, not this one. Moving this line
                 ' above them changes what they receive.
                 Mod_NetTools.MyGameVibeData_Combined._GameVibeData_01._Lable = Lable
@@ -170,10 +170,10 @@ Partial Public Class frm_GameVibe
 
                 If Lable = "Chassis" Then
                     Dim Array() As String = Outputs._ButtKicker_2_Output.Substring(comma, Outputs._ButtKicker_2_Output.Length - comma).Split(":")
-                    AddToFinalOutut(Array(0), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_02._Lable, 2, "FL")
-                    AddToFinalOutut(Array(1), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_02._Lable, 2, "FR")
-                    AddToFinalOutut(Array(2), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_02._Lable, 2, "RL")
-                    AddToFinalOutut(Array(3), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_02._Lable, 2, "RR")
+                    AddToFinalOutput(Array(0), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_02._Lable, 2, "FL")
+                    AddToFinalOutput(Array(1), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_02._Lable, 2, "FR")
+                    AddToFinalOutput(Array(2), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_02._Lable, 2, "RL")
+                    AddToFinalOutput(Array(3), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_02._Lable, 2, "RR")
 
                     Dim HighValue As Double = Mod_NetTools.MyGameVibeData_Combined._FL_Value
 
@@ -181,9 +181,9 @@ Partial Public Class frm_GameVibe
                     If Mod_NetTools.MyGameVibeData_Combined._RL_Value > HighValue Then HighValue = Mod_NetTools.MyGameVibeData_Combined._RL_Value
                     If Mod_NetTools.MyGameVibeData_Combined._RR_Value > HighValue Then HighValue = Mod_NetTools.MyGameVibeData_Combined._RR_Value
 
-                    AddToFinalOutut(HighValue.ToString, Mod_NetTools.MyGameVibeData_Combined._GameVibeData_02._Lable, 2, "")
+                    AddToFinalOutput(HighValue.ToString, Mod_NetTools.MyGameVibeData_Combined._GameVibeData_02._Lable, 2, "")
                 Else
-                    AddToFinalOutut(Outputs._ButtKicker_2_Output.Substring(comma, Outputs._ButtKicker_2_Output.Length - comma), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_02._Lable, 2, "")
+                    AddToFinalOutput(Outputs._ButtKicker_2_Output.Substring(comma, Outputs._ButtKicker_2_Output.Length - comma), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_02._Lable, 2, "")
                 End If
                 Mod_NetTools.MyGameVibeData_Combined._GameVibeData_02._Lable = Lable
             Catch ex As Exception
@@ -199,10 +199,10 @@ Partial Public Class frm_GameVibe
 
                 If Lable = "Chassis" Then
                     Dim Array() As String = Outputs._ButtKicker_3_Output.Substring(comma, Outputs._ButtKicker_3_Output.Length - comma).Split(":")
-                    AddToFinalOutut(Array(0), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_03._Lable, 3, "FL")
-                    AddToFinalOutut(Array(1), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_03._Lable, 3, "FR")
-                    AddToFinalOutut(Array(2), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_03._Lable, 3, "RL")
-                    AddToFinalOutut(Array(3), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_03._Lable, 3, "RR")
+                    AddToFinalOutput(Array(0), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_03._Lable, 3, "FL")
+                    AddToFinalOutput(Array(1), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_03._Lable, 3, "FR")
+                    AddToFinalOutput(Array(2), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_03._Lable, 3, "RL")
+                    AddToFinalOutput(Array(3), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_03._Lable, 3, "RR")
 
                     Dim HighValue As Double = Mod_NetTools.MyGameVibeData_Combined._FL_Value
 
@@ -210,9 +210,9 @@ Partial Public Class frm_GameVibe
                     If Mod_NetTools.MyGameVibeData_Combined._RL_Value > HighValue Then HighValue = Mod_NetTools.MyGameVibeData_Combined._RL_Value
                     If Mod_NetTools.MyGameVibeData_Combined._RR_Value > HighValue Then HighValue = Mod_NetTools.MyGameVibeData_Combined._RR_Value
 
-                    AddToFinalOutut(HighValue.ToString, Mod_NetTools.MyGameVibeData_Combined._GameVibeData_03._Lable, 3, "")
+                    AddToFinalOutput(HighValue.ToString, Mod_NetTools.MyGameVibeData_Combined._GameVibeData_03._Lable, 3, "")
                 Else
-                    AddToFinalOutut(Outputs._ButtKicker_3_Output.Substring(comma, Outputs._ButtKicker_3_Output.Length - comma), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_03._Lable, 3, "")
+                    AddToFinalOutput(Outputs._ButtKicker_3_Output.Substring(comma, Outputs._ButtKicker_3_Output.Length - comma), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_03._Lable, 3, "")
                 End If
                 Mod_NetTools.MyGameVibeData_Combined._GameVibeData_03._Lable = Lable
             Catch ex As Exception
@@ -228,10 +228,10 @@ Partial Public Class frm_GameVibe
 
                 If Lable = "Chassis" Then
                     Dim Array() As String = Outputs._ButtKicker_4_Output.Substring(comma, Outputs._ButtKicker_4_Output.Length - comma).Split(":")
-                    AddToFinalOutut(Array(0), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_04._Lable, 4, "FL")
-                    AddToFinalOutut(Array(1), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_04._Lable, 4, "FR")
-                    AddToFinalOutut(Array(2), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_04._Lable, 4, "RL")
-                    AddToFinalOutut(Array(3), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_04._Lable, 4, "RR")
+                    AddToFinalOutput(Array(0), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_04._Lable, 4, "FL")
+                    AddToFinalOutput(Array(1), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_04._Lable, 4, "FR")
+                    AddToFinalOutput(Array(2), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_04._Lable, 4, "RL")
+                    AddToFinalOutput(Array(3), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_04._Lable, 4, "RR")
 
                     Dim HighValue As Double = Mod_NetTools.MyGameVibeData_Combined._FL_Value
 
@@ -239,9 +239,9 @@ Partial Public Class frm_GameVibe
                     If Mod_NetTools.MyGameVibeData_Combined._RL_Value > HighValue Then HighValue = Mod_NetTools.MyGameVibeData_Combined._RL_Value
                     If Mod_NetTools.MyGameVibeData_Combined._RR_Value > HighValue Then HighValue = Mod_NetTools.MyGameVibeData_Combined._RR_Value
 
-                    AddToFinalOutut(HighValue.ToString, Mod_NetTools.MyGameVibeData_Combined._GameVibeData_04._Lable, 4, "")
+                    AddToFinalOutput(HighValue.ToString, Mod_NetTools.MyGameVibeData_Combined._GameVibeData_04._Lable, 4, "")
                 Else
-                    AddToFinalOutut(Outputs._ButtKicker_4_Output.Substring(comma, Outputs._ButtKicker_4_Output.Length - comma), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_04._Lable, 4, "")
+                    AddToFinalOutput(Outputs._ButtKicker_4_Output.Substring(comma, Outputs._ButtKicker_4_Output.Length - comma), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_04._Lable, 4, "")
                 End If
                 Mod_NetTools.MyGameVibeData_Combined._GameVibeData_04._Lable = Lable
             Catch ex As Exception
@@ -257,10 +257,10 @@ Partial Public Class frm_GameVibe
 
                 If Lable = "Chassis" Then
                     Dim Array() As String = Outputs._ButtKicker_5_Output.Substring(comma, Outputs._ButtKicker_5_Output.Length - comma).Split(":")
-                    AddToFinalOutut(Array(0), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_05._Lable, 5, "FL")
-                    AddToFinalOutut(Array(1), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_05._Lable, 5, "FR")
-                    AddToFinalOutut(Array(2), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_05._Lable, 5, "RL")
-                    AddToFinalOutut(Array(3), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_05._Lable, 5, "RR")
+                    AddToFinalOutput(Array(0), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_05._Lable, 5, "FL")
+                    AddToFinalOutput(Array(1), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_05._Lable, 5, "FR")
+                    AddToFinalOutput(Array(2), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_05._Lable, 5, "RL")
+                    AddToFinalOutput(Array(3), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_05._Lable, 5, "RR")
 
                     Dim HighValue As Double = Mod_NetTools.MyGameVibeData_Combined._FL_Value
 
@@ -268,9 +268,9 @@ Partial Public Class frm_GameVibe
                     If Mod_NetTools.MyGameVibeData_Combined._RL_Value > HighValue Then HighValue = Mod_NetTools.MyGameVibeData_Combined._RL_Value
                     If Mod_NetTools.MyGameVibeData_Combined._RR_Value > HighValue Then HighValue = Mod_NetTools.MyGameVibeData_Combined._RR_Value
 
-                    AddToFinalOutut(HighValue.ToString, Mod_NetTools.MyGameVibeData_Combined._GameVibeData_05._Lable, 5, "")
+                    AddToFinalOutput(HighValue.ToString, Mod_NetTools.MyGameVibeData_Combined._GameVibeData_05._Lable, 5, "")
                 Else
-                    AddToFinalOutut(Outputs._ButtKicker_5_Output.Substring(comma, Outputs._ButtKicker_5_Output.Length - comma), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_05._Lable, 5, "")
+                    AddToFinalOutput(Outputs._ButtKicker_5_Output.Substring(comma, Outputs._ButtKicker_5_Output.Length - comma), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_05._Lable, 5, "")
                 End If
                 Mod_NetTools.MyGameVibeData_Combined._GameVibeData_05._Lable = Lable
             Catch ex As Exception
@@ -286,10 +286,10 @@ Partial Public Class frm_GameVibe
 
                 If Lable = "Chassis" Then
                     Dim Array() As String = Outputs._ButtKicker_6_Output.Substring(comma, Outputs._ButtKicker_6_Output.Length - comma).Split(":")
-                    AddToFinalOutut(Array(0), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_06._Lable, 6, "FL")
-                    AddToFinalOutut(Array(1), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_06._Lable, 6, "FR")
-                    AddToFinalOutut(Array(2), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_06._Lable, 6, "RL")
-                    AddToFinalOutut(Array(3), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_06._Lable, 6, "RR")
+                    AddToFinalOutput(Array(0), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_06._Lable, 6, "FL")
+                    AddToFinalOutput(Array(1), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_06._Lable, 6, "FR")
+                    AddToFinalOutput(Array(2), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_06._Lable, 6, "RL")
+                    AddToFinalOutput(Array(3), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_06._Lable, 6, "RR")
 
                     Dim HighValue As Double = Mod_NetTools.MyGameVibeData_Combined._FL_Value
 
@@ -297,9 +297,9 @@ Partial Public Class frm_GameVibe
                     If Mod_NetTools.MyGameVibeData_Combined._RL_Value > HighValue Then HighValue = Mod_NetTools.MyGameVibeData_Combined._RL_Value
                     If Mod_NetTools.MyGameVibeData_Combined._RR_Value > HighValue Then HighValue = Mod_NetTools.MyGameVibeData_Combined._RR_Value
 
-                    AddToFinalOutut(HighValue.ToString, Mod_NetTools.MyGameVibeData_Combined._GameVibeData_06._Lable, 6, "")
+                    AddToFinalOutput(HighValue.ToString, Mod_NetTools.MyGameVibeData_Combined._GameVibeData_06._Lable, 6, "")
                 Else
-                    AddToFinalOutut(Outputs._ButtKicker_6_Output.Substring(comma, Outputs._ButtKicker_6_Output.Length - comma), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_06._Lable, 6, "")
+                    AddToFinalOutput(Outputs._ButtKicker_6_Output.Substring(comma, Outputs._ButtKicker_6_Output.Length - comma), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_06._Lable, 6, "")
                 End If
                 Mod_NetTools.MyGameVibeData_Combined._GameVibeData_06._Lable = Lable
             Catch ex As Exception
@@ -315,10 +315,10 @@ Partial Public Class frm_GameVibe
 
                 If Lable = "Chassis" Then
                     Dim Array() As String = Outputs._ButtKicker_7_Output.Substring(comma, Outputs._ButtKicker_7_Output.Length - comma).Split(":")
-                    AddToFinalOutut(Array(0), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_07._Lable, 7, "FL")
-                    AddToFinalOutut(Array(1), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_07._Lable, 7, "FR")
-                    AddToFinalOutut(Array(2), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_07._Lable, 7, "RL")
-                    AddToFinalOutut(Array(3), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_07._Lable, 7, "RR")
+                    AddToFinalOutput(Array(0), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_07._Lable, 7, "FL")
+                    AddToFinalOutput(Array(1), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_07._Lable, 7, "FR")
+                    AddToFinalOutput(Array(2), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_07._Lable, 7, "RL")
+                    AddToFinalOutput(Array(3), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_07._Lable, 7, "RR")
 
                     Dim HighValue As Double = Mod_NetTools.MyGameVibeData_Combined._FL_Value
 
@@ -326,9 +326,9 @@ Partial Public Class frm_GameVibe
                     If Mod_NetTools.MyGameVibeData_Combined._RL_Value > HighValue Then HighValue = Mod_NetTools.MyGameVibeData_Combined._RL_Value
                     If Mod_NetTools.MyGameVibeData_Combined._RR_Value > HighValue Then HighValue = Mod_NetTools.MyGameVibeData_Combined._RR_Value
 
-                    AddToFinalOutut(HighValue.ToString, Mod_NetTools.MyGameVibeData_Combined._GameVibeData_07._Lable, 7, "")
+                    AddToFinalOutput(HighValue.ToString, Mod_NetTools.MyGameVibeData_Combined._GameVibeData_07._Lable, 7, "")
                 Else
-                    AddToFinalOutut(Outputs._ButtKicker_7_Output.Substring(comma, Outputs._ButtKicker_7_Output.Length - comma), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_07._Lable, 7, "")
+                    AddToFinalOutput(Outputs._ButtKicker_7_Output.Substring(comma, Outputs._ButtKicker_7_Output.Length - comma), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_07._Lable, 7, "")
                 End If
                 Mod_NetTools.MyGameVibeData_Combined._GameVibeData_07._Lable = Lable
             Catch ex As Exception
@@ -344,10 +344,10 @@ Partial Public Class frm_GameVibe
 
                 If Lable = "Chassis" Then
                     Dim Array() As String = Outputs._ButtKicker_8_Output.Substring(comma, Outputs._ButtKicker_8_Output.Length - comma).Split(":")
-                    AddToFinalOutut(Array(0), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_08._Lable, 8, "FL")
-                    AddToFinalOutut(Array(1), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_08._Lable, 8, "FR")
-                    AddToFinalOutut(Array(2), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_08._Lable, 8, "RL")
-                    AddToFinalOutut(Array(3), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_08._Lable, 8, "RR")
+                    AddToFinalOutput(Array(0), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_08._Lable, 8, "FL")
+                    AddToFinalOutput(Array(1), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_08._Lable, 8, "FR")
+                    AddToFinalOutput(Array(2), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_08._Lable, 8, "RL")
+                    AddToFinalOutput(Array(3), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_08._Lable, 8, "RR")
 
                     Dim HighValue As Double = Mod_NetTools.MyGameVibeData_Combined._FL_Value
 
@@ -355,9 +355,9 @@ Partial Public Class frm_GameVibe
                     If Mod_NetTools.MyGameVibeData_Combined._RL_Value > HighValue Then HighValue = Mod_NetTools.MyGameVibeData_Combined._RL_Value
                     If Mod_NetTools.MyGameVibeData_Combined._RR_Value > HighValue Then HighValue = Mod_NetTools.MyGameVibeData_Combined._RR_Value
 
-                    AddToFinalOutut(HighValue.ToString, Mod_NetTools.MyGameVibeData_Combined._GameVibeData_08._Lable, 8, "")
+                    AddToFinalOutput(HighValue.ToString, Mod_NetTools.MyGameVibeData_Combined._GameVibeData_08._Lable, 8, "")
                 Else
-                    AddToFinalOutut(Outputs._ButtKicker_8_Output.Substring(comma, Outputs._ButtKicker_8_Output.Length - comma), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_08._Lable, 8, "")
+                    AddToFinalOutput(Outputs._ButtKicker_8_Output.Substring(comma, Outputs._ButtKicker_8_Output.Length - comma), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_08._Lable, 8, "")
                 End If
                 Mod_NetTools.MyGameVibeData_Combined._GameVibeData_08._Lable = Lable
             Catch ex As Exception
@@ -373,10 +373,10 @@ Partial Public Class frm_GameVibe
 
                 If Lable = "Chassis" Then
                     Dim Array() As String = Outputs._ButtKicker_9_Output.Substring(comma, Outputs._ButtKicker_9_Output.Length - comma).Split(":")
-                    AddToFinalOutut(Array(0), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_09._Lable, 9, "FL")
-                    AddToFinalOutut(Array(1), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_09._Lable, 9, "FR")
-                    AddToFinalOutut(Array(2), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_09._Lable, 9, "RL")
-                    AddToFinalOutut(Array(3), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_09._Lable, 9, "RR")
+                    AddToFinalOutput(Array(0), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_09._Lable, 9, "FL")
+                    AddToFinalOutput(Array(1), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_09._Lable, 9, "FR")
+                    AddToFinalOutput(Array(2), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_09._Lable, 9, "RL")
+                    AddToFinalOutput(Array(3), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_09._Lable, 9, "RR")
 
                     Dim HighValue As Double = Mod_NetTools.MyGameVibeData_Combined._FL_Value
 
@@ -384,9 +384,9 @@ Partial Public Class frm_GameVibe
                     If Mod_NetTools.MyGameVibeData_Combined._RL_Value > HighValue Then HighValue = Mod_NetTools.MyGameVibeData_Combined._RL_Value
                     If Mod_NetTools.MyGameVibeData_Combined._RR_Value > HighValue Then HighValue = Mod_NetTools.MyGameVibeData_Combined._RR_Value
 
-                    AddToFinalOutut(HighValue.ToString, Mod_NetTools.MyGameVibeData_Combined._GameVibeData_09._Lable, 9, "")
+                    AddToFinalOutput(HighValue.ToString, Mod_NetTools.MyGameVibeData_Combined._GameVibeData_09._Lable, 9, "")
                 Else
-                    AddToFinalOutut(Outputs._ButtKicker_9_Output.Substring(comma, Outputs._ButtKicker_9_Output.Length - comma), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_09._Lable, 9, "")
+                    AddToFinalOutput(Outputs._ButtKicker_9_Output.Substring(comma, Outputs._ButtKicker_9_Output.Length - comma), Mod_NetTools.MyGameVibeData_Combined._GameVibeData_09._Lable, 9, "")
                 End If
                 Mod_NetTools.MyGameVibeData_Combined._GameVibeData_09._Lable = Lable
             Catch ex As Exception
