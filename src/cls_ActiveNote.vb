@@ -158,8 +158,8 @@ Public Class cls_ActiveNote
     Private Sub CreateNoise()
 
         'Frequency and Volume importation and linear calculations
-        Dim NoteFreq As Double
-        Dim NoteVolume As Double
+        Dim NoteFreq_Start As Double
+        Dim NoteFreq_End As Double
 
         Dim VibeDataCombined As Double = 0
         Dim VibeDataVolumeD As Double = -1
@@ -172,9 +172,9 @@ Public Class cls_ActiveNote
         Dim SoundCard_Low As Double = 0
 
         'Load the soundcard settings from file.
-        Dim SoundCardSettings_1 As New SoundCard_Settings
+        Dim SoundCardSettings As New SoundCard_Settings
 
-        ' Either card loads into SoundCardSettings_1. A missing file leaves the default settings,
+        ' Either card loads into SoundCardSettings. A missing file leaves the default settings,
         ' so MinVolume and the card GUID keep their defaults.
         Select Case CardSettings
             Case InputCard.Card_1
@@ -185,7 +185,7 @@ Public Class cls_ActiveNote
                     Dim MyString As String = SR1.ReadToEnd
                     SR1.Close()
 
-                    SoundCardSettings_1 = DeSerializeString(MyString, "SoundCard_Settings")
+                    SoundCardSettings = DeSerializeString(MyString, "SoundCard_Settings")
                 End If
 
             Case InputCard.Card_2
@@ -196,12 +196,12 @@ Public Class cls_ActiveNote
                     Dim MyString As String = SR2.ReadToEnd
                     SR2.Close()
 
-                    SoundCardSettings_1 = DeSerializeString(MyString, "SoundCard_Settings")
+                    SoundCardSettings = DeSerializeString(MyString, "SoundCard_Settings")
                 End If
         End Select
 
         'Set Min and Max volumes for the Sound Cards
-        Dim MinVolume As Double = SoundCardSettings_1.MinVolume
+        Dim MinVolume As Double = SoundCardSettings.MinVolume
         ' MaxVolume is the span from MinVolume up to 100.
         Dim MaxVolume As Double = 100 - MinVolume
 
@@ -229,17 +229,14 @@ Public Class cls_ActiveNote
         Dim NewMin1 As Double = MinVolume + NewMax1
         Dim NewMin2 As Double = 100 - NewMax2
 
-        Dim old1 As Double = NewMin1
-        Dim old2 As Double = NewMin2
-
         ' Set only for "3D" with a non-chassis id; it enables the per-pass collision side
         ' switching below.
         Dim NoSoundLocation As Boolean = False
 
         Select Case CardSettings
             Case InputCard.Card_1
-                NoteFreq = MyVibID._Start_Freq1
-                NoteVolume = MyVibID._End_Freq1
+                NoteFreq_Start = MyVibID._Start_Freq1
+                NoteFreq_End = MyVibID._End_Freq1
                 ' A location string not listed here leaves the note's location unchanged. "None"
                 ' never reaches this point because Start_Tune returns for it.
                 Select Case MyVibID._Location1
@@ -282,8 +279,8 @@ Public Class cls_ActiveNote
                 MyNote.SetSoundFileName(MyVibID._SoundFileName1)
 
             Case InputCard.Card_2
-                NoteFreq = MyVibID._Start_Freq2
-                NoteVolume = MyVibID._End_Freq2
+                NoteFreq_Start = MyVibID._Start_Freq2
+                NoteFreq_End = MyVibID._End_Freq2
                 Select Case MyVibID._Location2
                     Case "All"
                         MyNote.SetSoundLocation_GameVibe(IPlugin_GameVibe.Soundlocation.All)
@@ -334,7 +331,7 @@ Public Class cls_ActiveNote
             Thread.Sleep(1)
         Next
 
-        MyNote.PlayNote_GameVibe(GameVibeHandle, SoundCardSettings_1.SoundCard_GUID)
+        MyNote.PlayNote_GameVibe(GameVibeHandle, SoundCardSettings.SoundCard_GUID)
 
         ' -5 differs from every value the loop produces, so the first pass always computes d.
         Dim OldVibeData As Double = -5
@@ -823,7 +820,7 @@ Public Class cls_ActiveNote
                 If VibeDataVolumeD <> -1 Then
 
                     'Calculate the volume so only the max volume % allowed for the Bass Shakers is played.
-                    d = (old2 - old1) * VibeDataVolumeD + old1
+                    d = (NewMin2 - NewMin1) * VibeDataVolumeD + NewMin1
 
                     ' Card caps are percentages applied after the range mapping. "All" uses
                     ' MaxAllVolume, while front locations and the Chassis FL/FR ids use
@@ -852,10 +849,10 @@ Public Class cls_ActiveNote
                             End If
                     End Select
 
-                    ' Frequency uses the same 0..1 position as volume, running from the
-                    ' _Start_Freq value in NoteFreq to the _End_Freq value in NoteVolume, and it
-                    ' is sent doubled. Example: 20 to 60 at 0.5 gives 40, sent as 80.
-                    VibeDataFreqF = (NoteVolume - NoteFreq) * VibeDataVolumeD + NoteFreq
+                    ' Frequency uses the same 0..1 position as volume, running from
+                    ' NoteFreq_Start to NoteFreq_End, and it is sent doubled. Example: 20 to 60 at
+                    ' 0.5 gives 40, sent as 80.
+                    VibeDataFreqF = (NoteFreq_End - NoteFreq_Start) * VibeDataVolumeD + NoteFreq_Start
 
                     'Send values to the audio thread.
                     MyNote.SetFrequency_GameVibe(VibeDataFreqF * 2)
@@ -893,9 +890,7 @@ Public Class cls_ActiveNote
     ''' -100, and below -100 the sign flips.
     ''' </summary>
     Private Function SetSensativity(Input As Double, Sensitivity As Integer) As Double
-        Dim i As Double = Input
-        Dim x As Double = i + (i * (Sensitivity * 0.01))
-        Return x
+        Return Input + (Input * (Sensitivity * 0.01))
     End Function
 
     ''' <summary>
