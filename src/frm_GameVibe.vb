@@ -302,9 +302,8 @@ Partial Public Class frm_GameVibe
 
     End Sub
     Private Sub Set_Is_3DChassis()
-        ' This path is built from LocalApplicationData\GameVibe, not from SavePath_GameVibe. If
-        ' the file is missing, Is_3DSoundCard1 and Is_3DSoundCard2 keep their previous values.
-        Dim LastState_FileName As String = System.Environment.GetFolderPath(System.Environment.SpecialFolder.LocalApplicationData) & "\GameVibe\VibeIDs\Chassis_VibrationID.cfg"
+        ' If the file is missing, Is_3DSoundCard1 and Is_3DSoundCard2 keep their previous values.
+        Dim LastState_FileName As String = SavePath_GameVibe & "\VibeIDs\Chassis_VibrationID.cfg"
         Dim TextIn As String
         Dim VibeIDs As New VibIDSettings
         If File.Exists(LastState_FileName) Then

@@ -4,8 +4,7 @@ Imports System.IO
 Public Class frm_IPSettings
 
     'Game Managers IP
-    Private Saved_IP_Address_File As String = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) _
-        & "\" & "GameVibe" & "\" & "GameManager" & "_" & "SavedIp.cfg"
+    Private Saved_IP_Address_File As String = SavePath_GameVibe & "\GameManager_SavedIp.cfg"
 
     'Moving this form
     Private frm_drag As Boolean
@@ -16,8 +15,7 @@ Public Class frm_IPSettings
 #Region "Misc - Load"
 
     Private Function IsAddressValid(ByVal addrString As String) As Boolean
-        ' TryParse overwrites the starting value; only the Boolean result is used.
-        Dim address As IPAddress = IPAddress.Parse("127.0.0.1")
+        Dim address As IPAddress = Nothing
         Return IPAddress.TryParse(addrString, address)
     End Function
 
@@ -100,7 +98,7 @@ Public Class frm_IPSettings
             Case Else
                 ' Codes from 0 to 32 pass through, so Backspace and control keys such as Ctrl+V
                 ' still work; pasted non-digits are cleared later by TextChanged.
-                If AscW(e.KeyChar) > Asc(Chr(Keys.Space)) Then
+                If AscW(e.KeyChar) > Keys.Space Then
                     e.Handled = True
                 End If
 
@@ -118,7 +116,7 @@ Public Class frm_IPSettings
 
 
             Case Else
-                If AscW(e.KeyChar) > Asc(Chr(Keys.Space)) Then
+                If AscW(e.KeyChar) > Keys.Space Then
                     e.Handled = True
                 End If
 
@@ -136,7 +134,7 @@ Public Class frm_IPSettings
 
 
             Case Else
-                If AscW(e.KeyChar) > Asc(Chr(Keys.Space)) Then
+                If AscW(e.KeyChar) > Keys.Space Then
                     e.Handled = True
                 End If
 
@@ -154,7 +152,7 @@ Public Class frm_IPSettings
 
 
             Case Else
-                If AscW(e.KeyChar) > Asc(Chr(Keys.Space)) Then
+                If AscW(e.KeyChar) > Keys.Space Then
                     e.Handled = True
                 End If
 
