@@ -58,7 +58,7 @@ Module Mod_ProfileManagement
 
     End Sub
 
-    Private Sub LoadControlsToStructure(ByVal GameName As String, ByVal ProfileName As String)
+    Private Sub LoadProfileToStructure(ByVal GameName As String, ByVal ProfileName As String)
 
         Dim FolderPath As String
         Dim PathName As String
@@ -340,7 +340,7 @@ Module Mod_ProfileManagement
 
         ' The profile is loaded from disk before it is pushed to the controls.
         ' LoadStructureToControls shows whatever MyProfileSettings holds.
-        LoadControlsToStructure(frm_GameVibe.cbo_GameNameList.SelectedItem.ToString(), frm_GameVibe.cb_SelectedProfile_ProfileEditor.SelectedItem.ToString())
+        LoadProfileToStructure(frm_GameVibe.cbo_GameNameList.SelectedItem.ToString(), frm_GameVibe.cb_SelectedProfile_ProfileEditor.SelectedItem.ToString())
         LoadStructureToControls(MyProfileSettings)
 
         ' Default can only be copied. Rename and Delete stay off so the profile the fallbacks rely

@@ -35,11 +35,11 @@ Public Class frm_SoundCardSettings
     Private TestToneOn As Boolean = False
 
     '============================ BASIC STUFF =======================
-    Private Sub frm_Settings_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frm_SoundCardSettings_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Closing the form stops any test tone that is still playing.
         Call AllTestToneOff()
     End Sub
-    Private Sub frm_Settings_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frm_SoundCardSettings_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         ' All six bars take their height from txt_MinVol1, minus 1, so they line up with the
         ' larger-font text boxes beside them.
@@ -584,14 +584,14 @@ Public Class frm_SoundCardSettings
         End If
     End Sub
     'MOVING THE FORM================================
-    Private Sub frm_Settings_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
+    Private Sub frm_SoundCardSettings_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
         frm_drag = True
         ' Stores how far below the form's top edge the cursor was pressed. For example, with the
         ' cursor at screen Y 400 and Top 300 this is 100, so moving the cursor to Y 450 puts Top
         ' at 350.
         frm_mousey = Windows.Forms.Cursor.Position.Y - Me.Top
     End Sub
-    Private Sub frm_Settings_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
+    Private Sub frm_SoundCardSettings_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
         If frm_drag Then
             Me.Top = Windows.Forms.Cursor.Position.Y - frm_mousey
             ' The horizontal offset comes from frm_point, the cursor's client position captured on
@@ -603,7 +603,7 @@ Public Class frm_SoundCardSettings
             frm_point = Me.PointToClient(Control.MousePosition)
         End If
     End Sub
-    Private Sub frm_Settings_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseUp
+    Private Sub frm_SoundCardSettings_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseUp
         frm_drag = False
     End Sub
     Private Sub rad_SoundCard1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rad_SoundCard1.CheckedChanged
