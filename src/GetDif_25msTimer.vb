@@ -24,7 +24,7 @@ Public Class GetDif_25msTimer
             Output_DUT = Output_DUT * -1 'Make Positive Value
         End If
 
-        OldInput = Input_Value ' NOTE:  MOVED TO AFTER CALCULATION!
+        OldInput = Input_Value
 
         ' The hold only ends when a call arrives after more than 25 ms has passed.
         If MyTimer.IsRunning Then

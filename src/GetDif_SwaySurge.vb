@@ -36,7 +36,7 @@ Public Class GetDif_SwaySurge
             Output_DUT = Output_DUT * -1 'Make Positive Value
         End If
 
-        OldInput = Input_Value ' NOTE:  MOVED TO AFTER CALCULATION!
+        OldInput = Input_Value
 
         If MyTimer.IsRunning Then
             If MyTimer.ElapsedMilliseconds > 50 Then

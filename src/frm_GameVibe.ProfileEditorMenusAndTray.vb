@@ -9,11 +9,9 @@ Partial Public Class frm_GameVibe
         ' label. The slider only takes effect when the label names a channel that uses profiling;
         ' otherwise it is forced back to 0.
         If lbl_GameVibe3.Text <> "---------" And lbl_GameVibe3.Text <> "GameVibe3" And Uses_Profiling(lbl_GameVibe3.Text) Then
-            ' Relocate in step global.
             txt_Profile_GameVibe3.Text = sb_Profile_GameVibe3.Value.ToString()
             MyProfileSettings._ProfileVibe_03 = sb_Profile_GameVibe3.Value
             SetSameSliders_Profile(sb_Profile_GameVibe3.Value, 3)
-            ' Jump in last.
             CheckSaveProfile_WereEditsMade = True
         Else
             ' Setting Value here raises ValueChanged once more. That pass lands in this branch
@@ -24,11 +22,9 @@ Partial Public Class frm_GameVibe
     End Sub
     Private Sub sb_Profile_GameVibe4_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles sb_Profile_GameVibe4.ValueChanged
         If lbl_GameVibe4.Text <> "---------" And lbl_GameVibe4.Text <> "GameVibe4" And Uses_Profiling(lbl_GameVibe4.Text) Then
-            ' Relocate in step global.
             txt_Profile_GameVibe4.Text = sb_Profile_GameVibe4.Value.ToString()
             MyProfileSettings._ProfileVibe_04 = sb_Profile_GameVibe4.Value
             SetSameSliders_Profile(sb_Profile_GameVibe4.Value, 4)
-            ' Jump in last.
             CheckSaveProfile_WereEditsMade = True
         Else
             sb_Profile_GameVibe4.Value = 0
@@ -37,11 +33,9 @@ Partial Public Class frm_GameVibe
     End Sub
     Private Sub sb_Profile_GameVibe5_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles sb_Profile_GameVibe5.ValueChanged
         If lbl_GameVibe5.Text <> "---------" And lbl_GameVibe5.Text <> "GameVibe5" And Uses_Profiling(lbl_GameVibe5.Text) Then
-            ' Relocate in step global.
             txt_Profile_GameVibe5.Text = sb_Profile_GameVibe5.Value.ToString()
             MyProfileSettings._ProfileVibe_05 = sb_Profile_GameVibe5.Value
             SetSameSliders_Profile(sb_Profile_GameVibe5.Value, 5)
-            ' Jump in last.
             CheckSaveProfile_WereEditsMade = True
         Else
             sb_Profile_GameVibe5.Value = 0
@@ -50,11 +44,9 @@ Partial Public Class frm_GameVibe
     End Sub
     Private Sub sb_Profile_GameVibe6_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles sb_Profile_GameVibe6.ValueChanged
         If lbl_GameVibe6.Text <> "---------" And lbl_GameVibe6.Text <> "GameVibe6" And Uses_Profiling(lbl_GameVibe6.Text) Then
-            ' Relocate in step global.
             txt_Profile_GameVibe6.Text = sb_Profile_GameVibe6.Value.ToString()
             MyProfileSettings._ProfileVibe_06 = sb_Profile_GameVibe6.Value
             SetSameSliders_Profile(sb_Profile_GameVibe6.Value, 6)
-            ' Jump in last.
             CheckSaveProfile_WereEditsMade = True
         Else
             sb_Profile_GameVibe6.Value = 0
@@ -63,11 +55,9 @@ Partial Public Class frm_GameVibe
     End Sub
     Private Sub sb_Profile_GameVibe7_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles sb_Profile_GameVibe7.ValueChanged
         If lbl_GameVibe7.Text <> "---------" And lbl_GameVibe7.Text <> "GameVibe7" And Uses_Profiling(lbl_GameVibe7.Text) Then
-            ' Relocate in step global.
             txt_Profile_GameVibe7.Text = sb_Profile_GameVibe7.Value.ToString()
             MyProfileSettings._ProfileVibe_07 = sb_Profile_GameVibe7.Value
             SetSameSliders_Profile(sb_Profile_GameVibe7.Value, 7)
-            ' Jump in last.
             CheckSaveProfile_WereEditsMade = True
         Else
             sb_Profile_GameVibe7.Value = 0
@@ -76,11 +66,9 @@ Partial Public Class frm_GameVibe
     End Sub
     Private Sub sb_Profile_GameVibe8_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles sb_Profile_GameVibe8.ValueChanged
         If lbl_GameVibe8.Text <> "---------" And lbl_GameVibe8.Text <> "GameVibe8" And Uses_Profiling(lbl_GameVibe8.Text) Then
-            ' Relocate in step global.
             txt_Profile_GameVibe8.Text = sb_Profile_GameVibe8.Value.ToString()
             MyProfileSettings._ProfileVibe_08 = sb_Profile_GameVibe8.Value
             SetSameSliders_Profile(sb_Profile_GameVibe8.Value, 8)
-            ' Jump in last.
             CheckSaveProfile_WereEditsMade = True
         Else
             sb_Profile_GameVibe8.Value = 0
@@ -89,11 +77,9 @@ Partial Public Class frm_GameVibe
     End Sub
     Private Sub sb_Profile_GameVibe9_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles sb_Profile_GameVibe9.ValueChanged
         If lbl_GameVibe9.Text <> "---------" And lbl_GameVibe9.Text <> "GameVibe9" And Uses_Profiling(lbl_GameVibe9.Text) Then
-            ' Relocate in step global.
             txt_Profile_GameVibe9.Text = sb_Profile_GameVibe9.Value.ToString()
             MyProfileSettings._ProfileVibe_09 = sb_Profile_GameVibe9.Value
             SetSameSliders_Profile(sb_Profile_GameVibe9.Value, 9)
-            ' Jump in last.
             CheckSaveProfile_WereEditsMade = True
         Else
             sb_Profile_GameVibe9.Value = 0
