@@ -1,6 +1,5 @@
 Imports System
 Imports System.Xml.XPath
-Imports GameVibe_PluginAPI.GameVibe_PluginAPI
 Imports System.Security.Cryptography
 Imports Microsoft.DirectX.DirectSound
 Imports System.Threading

@@ -6,7 +6,6 @@ Imports System.IO.Ports
 Imports Microsoft.DirectX
 Imports Microsoft.DirectX.DirectSound
 
-Imports System.ServiceProcess
 Imports System.Net.Sockets
 
 Imports System.Math

@@ -2,11 +2,7 @@ Imports System.Drawing
 Imports System.Drawing.Drawing2D
 Imports System.Drawing.Imaging
 Imports System.Math
-Imports GameVibe.GUI_Library
-Imports GameVibe.MainProgram
 Imports GameVibe_PluginAPI
-Imports GameVibe.DevInfo
-Imports GameVibe.TwentyFourPaths
 Imports System.Runtime.Serialization.Formatters.Binary
 
 

@@ -396,7 +396,7 @@ Partial Public Class frm_HiLow
     ''' <summary>
     ''' Every channel starts at capturing highs, so that state stays in effect when the file is
     ''' missing. It also stays when reading, deserializing or the cast fails, because the exception
-    ''' is swallowed before the assignment at 448 runs.
+    ''' is swallowed before the assignment runs.
     ''' </summary>
     Private Sub Load_HiLow_Buttons()
 
