@@ -316,9 +316,9 @@ Partial Public Class frm_GameVibe
 
             Try
 
-                Dim di As IO.DirectoryInfo = New IO.DirectoryInfo(pathString)
-                Dim diar1 As IO.FileInfo() = di.GetFiles()
-                Dim dra As IO.FileInfo
+                Dim SoundsFolder As IO.DirectoryInfo = New IO.DirectoryInfo(pathString)
+                Dim SoundFiles As IO.FileInfo() = SoundsFolder.GetFiles()
+                Dim SoundFileInfo As IO.FileInfo
 
                 frm_VibeSettings.cbo_Sound1.Items.Clear()
                 frm_VibeSettings.cbo_Sound2.Items.Clear()
@@ -329,12 +329,12 @@ Partial Public Class frm_GameVibe
                 frm_VibeSettings.cbo_Sound_Main.Items.Add("-")
                 ' Every file in the folder is listed, whatever its type. Two files that share a
                 ' name before the first dot produce duplicate entries.
-                For Each dra In diar1
+                For Each SoundFileInfo In SoundFiles
 
                     ' Replace is case sensitive, so ".WAV" stays in the name. The Split below
                     ' still keeps only the part before the first dot. For example, "sin.wav"
                     ' becomes "sin", then "Sin", which matches the default selected below.
-                    Dim SoundFile = dra.Name.Replace(".wav", "")
+                    Dim SoundFile = SoundFileInfo.Name.Replace(".wav", "")
                     SoundFile = System.Globalization.CultureInfo.CurrentCulture.TextInfo.ToTitleCase(SoundFile)
 
                     Dim SoundFileSplit = SoundFile.Split(".")
@@ -351,14 +351,14 @@ Partial Public Class frm_GameVibe
 
             Catch ex As Exception
                 ' End stops the whole process at once, without running form closing events.
-                MessageBox.Show("Error loading Sound files." & Chr(13) & Chr(10) & "Game Vibe will now exit.", "Game Vibe", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show("Error loading Sound files." & vbCrLf & "Game Vibe will now exit.", "Game Vibe", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End
             End Try
 
         Else
             ' A missing Sounds folder also ends the program, since sounds cannot be chosen without
             ' it.
-            MessageBox.Show("Now Sound files found?" & Chr(13) & Chr(10) & "Game Vibe will now exit.", "Game Vibe", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show("Now Sound files found?" & vbCrLf & "Game Vibe will now exit.", "Game Vibe", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End
         End If
 
