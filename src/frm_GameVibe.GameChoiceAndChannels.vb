@@ -139,7 +139,7 @@ Partial Public Class frm_GameVibe
     ''' Moves focus to btn_Focus before disabling this form, then shows frm_IPSettings. This handler
     ''' never re-enables the form.
     ''' </summary>
-    Private Sub btn_Settings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_IpSettings.Click
+    Private Sub btn_IpSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_IpSettings.Click
 
         btn_Focus.Focus()
         Me.Enabled = False
@@ -149,14 +149,14 @@ Partial Public Class frm_GameVibe
         frm_IPSettings.TopMost = True
         frm_IPSettings.TopMost = False
 
-    End Sub 'btn_Settings_Click()
+    End Sub 'btn_IpSettings_Click()
 
     ''' <summary>
     ''' Volume slider for channel 1. On a named channel the value goes to the text box, to
     ''' MyProfileSettings and to SetSameSliders_Volume, and the profile is marked as edited. On an
     ''' unnamed channel the value is forced to 0 and no edit is recorded.
     ''' </summary>
-    Private Sub sb_GameVibe1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sb_Volume_GameVibe1.ValueChanged
+    Private Sub sb_Volume_GameVibe1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sb_Volume_GameVibe1.ValueChanged
 
         If Not Me.lbl_GameVibe1.Text = "---------" And Not Me.lbl_GameVibe1.Text = "GameVibe1" Then
             Me.txt_Volume_GameVibe1.Text = sb_Volume_GameVibe1.Value.ToString
@@ -170,12 +170,12 @@ Partial Public Class frm_GameVibe
             Me.txt_Volume_GameVibe1.Text = "0"
         End If
 
-    End Sub 'sb_GameVibe1_ValueChanged()
+    End Sub 'sb_Volume_GameVibe1_ValueChanged()
 
     ''' <summary>
     ''' Same rule as channel 1, applied to channel 2.
     ''' </summary>
-    Private Sub sb_GameVibe2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sb_Volume_GameVibe2.ValueChanged
+    Private Sub sb_Volume_GameVibe2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sb_Volume_GameVibe2.ValueChanged
 
         If Not Me.lbl_GameVibe2.Text = "---------" And Not Me.lbl_GameVibe2.Text = "GameVibe2" Then
             Me.txt_Volume_GameVibe2.Text = sb_Volume_GameVibe2.Value.ToString
@@ -187,12 +187,12 @@ Partial Public Class frm_GameVibe
             Me.txt_Volume_GameVibe2.Text = "0"
         End If
 
-    End Sub 'sb_GameVibe2_ValueChanged()
+    End Sub 'sb_Volume_GameVibe2_ValueChanged()
 
     ''' <summary>
     ''' Same rule as channel 1, applied to channel 3.
     ''' </summary>
-    Private Sub sb_GameVibe3_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sb_Volume_GameVibe3.ValueChanged
+    Private Sub sb_Volume_GameVibe3_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sb_Volume_GameVibe3.ValueChanged
 
         If Not Me.lbl_GameVibe3.Text = "---------" And Not Me.lbl_GameVibe3.Text = "GameVibe3" Then
             Me.txt_Volume_GameVibe3.Text = sb_Volume_GameVibe3.Value.ToString
@@ -204,12 +204,12 @@ Partial Public Class frm_GameVibe
             Me.txt_Volume_GameVibe3.Text = "0"
         End If
 
-    End Sub 'sb_GameVibe3_ValueChanged()
+    End Sub 'sb_Volume_GameVibe3_ValueChanged()
 
     ''' <summary>
     ''' Same rule as channel 1, applied to channel 4.
     ''' </summary>
-    Private Sub sb_GameVibe4_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sb_Volume_GameVibe4.ValueChanged
+    Private Sub sb_Volume_GameVibe4_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sb_Volume_GameVibe4.ValueChanged
 
         If Not Me.lbl_GameVibe4.Text = "---------" And Not Me.lbl_GameVibe4.Text = "GameVibe4" Then
             Me.txt_Volume_GameVibe4.Text = sb_Volume_GameVibe4.Value.ToString
@@ -221,12 +221,12 @@ Partial Public Class frm_GameVibe
             Me.txt_Volume_GameVibe4.Text = "0"
         End If
 
-    End Sub 'sb_GameVibe4_ValueChanged()
+    End Sub 'sb_Volume_GameVibe4_ValueChanged()
 
     ''' <summary>
     ''' Same rule as channel 1, applied to channel 5.
     ''' </summary>
-    Private Sub sb_GameVibe5_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sb_Volume_GameVibe5.ValueChanged
+    Private Sub sb_Volume_GameVibe5_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sb_Volume_GameVibe5.ValueChanged
 
         If Not Me.lbl_GameVibe5.Text = "---------" And Not Me.lbl_GameVibe5.Text = "GameVibe5" Then
             Me.txt_Volume_GameVibe5.Text = sb_Volume_GameVibe5.Value.ToString
@@ -238,12 +238,12 @@ Partial Public Class frm_GameVibe
             Me.txt_Volume_GameVibe5.Text = "0"
         End If
 
-    End Sub 'sb_GameVibe5_ValueChanged()
+    End Sub 'sb_Volume_GameVibe5_ValueChanged()
 
     ''' <summary>
     ''' Same rule as channel 1, applied to channel 6.
     ''' </summary>
-    Private Sub sb_GameVibe6_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sb_Volume_GameVibe6.ValueChanged
+    Private Sub sb_Volume_GameVibe6_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sb_Volume_GameVibe6.ValueChanged
 
         If Not Me.lbl_GameVibe6.Text = "---------" And Not Me.lbl_GameVibe6.Text = "GameVibe6" Then
             Me.txt_Volume_GameVibe6.Text = sb_Volume_GameVibe6.Value.ToString
@@ -255,12 +255,12 @@ Partial Public Class frm_GameVibe
             Me.txt_Volume_GameVibe6.Text = "0"
         End If
 
-    End Sub 'sb_GameVibe6_ValueChanged()
+    End Sub 'sb_Volume_GameVibe6_ValueChanged()
 
     ''' <summary>
     ''' Same rule as channel 1, applied to channel 7.
     ''' </summary>
-    Private Sub sb_GameVibe7_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sb_Volume_GameVibe7.ValueChanged
+    Private Sub sb_Volume_GameVibe7_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sb_Volume_GameVibe7.ValueChanged
 
         If Not Me.lbl_GameVibe7.Text = "---------" And Not Me.lbl_GameVibe7.Text = "GameVibe7" Then
             Me.txt_Volume_GameVibe7.Text = sb_Volume_GameVibe7.Value.ToString
@@ -272,12 +272,12 @@ Partial Public Class frm_GameVibe
             Me.txt_Volume_GameVibe7.Text = "0"
         End If
 
-    End Sub 'sb_GameVibe7_ValueChanged()
+    End Sub 'sb_Volume_GameVibe7_ValueChanged()
 
     ''' <summary>
     ''' Same rule as channel 1, applied to channel 8.
     ''' </summary>
-    Private Sub sb_GameVibe8_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sb_Volume_GameVibe8.ValueChanged
+    Private Sub sb_Volume_GameVibe8_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sb_Volume_GameVibe8.ValueChanged
 
         If Not Me.lbl_GameVibe8.Text = "---------" And Not Me.lbl_GameVibe8.Text = "GameVibe8" Then
             Me.txt_Volume_GameVibe8.Text = sb_Volume_GameVibe8.Value.ToString
@@ -289,12 +289,12 @@ Partial Public Class frm_GameVibe
             Me.txt_Volume_GameVibe8.Text = "0"
         End If
 
-    End Sub 'sb_GameVibe8_ValueChanged()
+    End Sub 'sb_Volume_GameVibe8_ValueChanged()
 
     ''' <summary>
     ''' Same rule as channel 1, applied to channel 9.
     ''' </summary>
-    Private Sub sb_GameVibe9_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sb_Volume_GameVibe9.ValueChanged
+    Private Sub sb_Volume_GameVibe9_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sb_Volume_GameVibe9.ValueChanged
 
         If Not Me.lbl_GameVibe9.Text = "---------" And Not Me.lbl_GameVibe9.Text = "GameVibe9" Then
             Me.txt_Volume_GameVibe9.Text = sb_Volume_GameVibe9.Value.ToString
@@ -306,7 +306,7 @@ Partial Public Class frm_GameVibe
             Me.txt_Volume_GameVibe9.Text = "0"
         End If
 
-    End Sub 'sb_GameVibe9_ValueChanged()
+    End Sub 'sb_Volume_GameVibe9_ValueChanged()
 
     ''' <summary>
     ''' Toggles mute for channel 1. The click is ignored when no game is chosen or the channel is
