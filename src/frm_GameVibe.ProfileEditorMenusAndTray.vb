@@ -198,6 +198,9 @@ Partial Public Class frm_GameVibe
     End Sub
     Private Sub ExitToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ExitToolStripMenuItem.Click
         NotifyIcon1.Dispose()
+        ' A window such as Vibe Creator disables this form while it is open, and a disabled form
+        ' does not close.
+        Me.Enabled = True
         Me.Close()
     End Sub
     Private Sub HiLowToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles HiLowToolStripMenuItem.Click

@@ -32,8 +32,8 @@ Public Module Program
     ''' <summary>
     ''' The tests' own process is started with an argument to run a part of the program that ends
     ''' the process: "load-plugin Name" loads one audio plugin, "start args" runs GameVibe, and
-    ''' "exit args" runs it, chooses Exit from the tray menu after three seconds and then sends
-    ''' it a datagram.
+    ''' "exit args" runs it, opens Vibe Creator and chooses Exit from the tray menu after three
+    ''' seconds and then sends it a datagram.
     ''' </summary>
     <STAThread>
     Sub Main(ByVal args As String())
@@ -47,7 +47,12 @@ Public Module Program
         Else
             If args(0) = "exit" Then
                 Dim clicker As New Windows.Forms.Timer With {.Interval = 3000}
-                AddHandler clicker.Tick, Sub() GameVibe.My.MyProject.Forms.frm_GameVibe.ExitToolStripMenuItem.PerformClick()
+                AddHandler clicker.Tick, Sub()
+                                             clicker.Stop()
+                                             ' Vibe Creator disables the main window while it is open.
+                                             GameVibe.My.MyProject.Forms.frm_GameVibe.btn_VibeSettings.PerformClick()
+                                             GameVibe.My.MyProject.Forms.frm_GameVibe.ExitToolStripMenuItem.PerformClick()
+                                         End Sub
                 clicker.Start()
             End If
             GameVibe.My.MyProject.Application.Run(args.Skip(1).ToArray)

@@ -309,8 +309,8 @@ Public Class SettingsTests
                  Raise(main, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
                  Assert.Equal(Top + 40, main.Top)
              End Sub)
-        ' Exit closes the program. With a tray that shows the icon, as on a desktop, the process
-        ' still ends at once and cleanly.
+        ' Exit closes the program, also while Vibe Creator has disabled the main window. With a tray
+        ' that shows the icon, as on a desktop, the process still ends at once and cleanly.
         Using Tray As Diagnostics.Process = Diagnostics.Process.Start("trayer")
             Threading.Thread.Sleep(1000)
             Try
